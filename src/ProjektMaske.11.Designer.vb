@@ -1,0 +1,62 @@
+Partial Class ProjektMaske
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LabelAS1 As Label
+    Friend WithEvents PanelAB2 As Panel
+    Friend WithEvents LabelAK6 As Label
+    Friend WithEvents TextBoxAB42 As TextBox
+    Friend WithEvents RadioButtonAK2 As RadioButton
+    Friend WithEvents LabelAK7 As Label
+    Friend WithEvents RadioButtonAK1 As RadioButton
+    Friend WithEvents LabelAK3 As Label
+    Friend WithEvents LabelAK2 As Label
+    Friend WithEvents LabelAK5 As Label
+    Friend WithEvents LabelAK4 As Label
+    Friend WithEvents TextBoxAB43 As TextBox
+    Friend WithEvents TextBoxAB41 As TextBox
+    Friend WithEvents LabelAK1 As Label
+    Friend WithEvents PanelAB4 As Panel
+    Friend WithEvents DataGridView3 As DataGridView
+    Friend WithEvents TabPageINPUT1 As TabPage
+    Friend WithEvents PanelP3 As Panel
+    Friend WithEvents DataGridView2 As DataGridView
+    Friend WithEvents RadioButtonP1 As RadioButton
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents RadioButtonP2 As RadioButton
+    Friend WithEvents TabControlProjekt As TabControl
+    Friend WithEvents TabControlLateraleVerformung As TabControl
+    Friend WithEvents TabPageLATOUTPUT1_1 As TabPage
+    Friend WithEvents TabPageLATOUTPUT1_2 As TabPage
+    Friend WithEvents TabPageLATOUTPUT1_3 As TabPage
+    Friend WithEvents TabPageLATOUTPUT1_4 As TabPage
+    Friend WithEvents TabPageLATOUTPUT1_5 As TabPage
+    Friend WithEvents TabPageLATOUTPUT1_6 As TabPage
+    Friend WithEvents TabControlAxialeVerformung As TabControl
+    Friend WithEvents TabPageAXIOUTPUT4_1 As TabPage
+    Friend WithEvents TabPageAXIOUTPUT4_2 As TabPage
+    Friend WithEvents TabPageAXIOUTPUT4_3 As TabPage
+    Friend WithEvents TabPageAXIOUTPUT4_4 As TabPage
+    Friend WithEvents DataGridViewErgebnisAV1 As DataGridView
+    Friend WithEvents DataGridViewErgebnisAV2 As DataGridView
+    Friend WithEvents DataGridViewErgebnisAV3 As DataGridView
+    Friend WithEvents DataGridViewErgebnisAT1 As DataGridView
+    Friend WithEvents DataGridViewErgebnisAT2 As DataGridView
+    Friend WithEvents DataGridViewErgebnisAT3 As DataGridView
+    Friend WithEvents DataGridViewErgebnisLV1 As DataGridView
+    Friend WithEvents DataGridViewErgebnisLV2 As DataGridView
+    Friend WithEvents DataGridViewErgebnisLV3 As DataGridView
+    Friend WithEvents DataGridViewErgebnisLV4 As DataGridView
+    Friend WithEvents DataGridViewErgebnisLV5 As DataGridView
+    Friend WithEvents DataGridViewErgebnisLV6 As DataGridView
+    Friend WithEvents DataGridViewErgebnisAV4 As DataGridView
+    Friend WithEvents TemplateAV1 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateLV1 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateAV2 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateAV3 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateAV4 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateLV2 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateLV3 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateLV4 As ZedGraph.ZedGraphControl
+    Friend WithEvents TemplateLV5 As ZedGraph.ZedGraphControl
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class ProjektMaske
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TemplateZLZ1 As ZedGraph.ZedGraphControl
+    Friend WithEvents DataGridViewZLZ1 As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelZAZ0 As System.Windows.Forms.Label
+    Friend WithEvents TabPageINPUT7_2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageINPUT7_4 As System.Windows.Forms.TabPage
+    Friend WithEvents Chart1 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents HScrollBar1 As System.Windows.Forms.HScrollBar
+    Friend WithEvents VScrollBar2 As System.Windows.Forms.VScrollBar
+    Friend WithEvents HScrollBar2 As System.Windows.Forms.HScrollBar
+    Friend WithEvents Chart2 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents DateiToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ErgebnisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnsichtToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CSVDateiLesenToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBoxL1 As System.Windows.Forms.PictureBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents DateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeueMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LadenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpeichernMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpeichernUnterMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportierenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportierenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DruckerMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlleDruckenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EinzelneDruckenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BeendenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BearbeitenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BerechnungMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeueLinieErzeugenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeueLinieErzeugenMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EineLinieLöschenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EineLinieLöschenMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlleLinieLöschenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ErToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AbToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CSVDateiSpeichernMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CSVDateiLesenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents PanelL2 As System.Windows.Forms.Panel
+    Friend WithEvents PictureIcon7 As System.Windows.Forms.PictureBox
+    Friend WithEvents TabPageINPUT6 As System.Windows.Forms.TabPage
+    Friend WithEvents PanelV1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxV1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxV2 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelV2 As System.Windows.Forms.Label
+    Friend WithEvents LabelV1 As System.Windows.Forms.Label
+End Class

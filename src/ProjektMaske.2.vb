@@ -1,0 +1,4 @@
+Partial Public Class ProjektMaske
+    Inherits System.Windows.Forms.Form
+
+End Class

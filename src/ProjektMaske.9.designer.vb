@@ -1,0 +1,54 @@
+Partial Class ProjektMaske
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelP1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelP1 As System.Windows.Forms.Label
+    Friend WithEvents LabelP2 As System.Windows.Forms.Label
+    Friend WithEvents LabelP3 As System.Windows.Forms.Label
+    Friend WithEvents LabelP4 As System.Windows.Forms.Label
+    Friend WithEvents LabelP5 As System.Windows.Forms.Label
+    Friend WithEvents LabelP6 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxP1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxP2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxP3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxP4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxP5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxP6 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelP2 As System.Windows.Forms.Panel
+    Friend WithEvents LabelAP1 As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxAP1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAP2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAP3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAP4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAP5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAP6 As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelLP1 As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxLP1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxLP2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxLP3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxLP4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxLP5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxLP6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxALP1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxALP2 As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelALP1 As System.Windows.Forms.Label
+    Friend WithEvents LabelALP2 As System.Windows.Forms.Label
+    Friend WithEvents LabelALP3 As System.Windows.Forms.Label
+    Friend WithEvents LabelALP4 As System.Windows.Forms.Label
+    Friend WithEvents LabelALP6 As System.Windows.Forms.Label
+    Friend WithEvents LabelALP7 As System.Windows.Forms.Label
+    Friend WithEvents LabelALP8 As System.Windows.Forms.Label
+    Friend WithEvents LabelALP9 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxALP1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxALP2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxALP3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxALP4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxALP6 As System.Windows.Forms.TextBox
+    Friend WithEvents PictureIcon3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelIcon1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureIcon1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureIcon2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelIcon3 As System.Windows.Forms.Panel
+    Friend WithEvents PictureIcon12 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureIcon11 As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,60 @@
+Partial Class ProjektMaske
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridView9 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridView10 As System.Windows.Forms.DataGridView
+    Friend WithEvents CheckBoxV1 As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelV2 As System.Windows.Forms.Panel
+    Friend WithEvents CheckBoxV2 As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPageINPUT5 As System.Windows.Forms.TabPage
+    Friend WithEvents PanelG4 As System.Windows.Forms.Panel
+    Friend WithEvents PanelG1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBoxG1 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelG2 As System.Windows.Forms.Label
+    Friend WithEvents LabelG1 As System.Windows.Forms.Label
+    Friend WithEvents PictureBoxG2 As System.Windows.Forms.PictureBox
+    Friend WithEvents DataGridView8 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridView7 As System.Windows.Forms.DataGridView
+    Friend WithEvents CheckBoxABT2 As System.Windows.Forms.CheckBox
+    Friend WithEvents OpStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpracheMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnglischMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeutschMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPageAXIOUTPUT2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControlAxialeTragAbminderung As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageAXIOUTPUT2_3 As System.Windows.Forms.TabPage
+    Friend WithEvents DataGridViewErgebnisATA5 As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageAXIOUTPUT2_1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageAXIOUTPUT2_4 As System.Windows.Forms.TabPage
+    Friend WithEvents DataGridViewErgebnisATA6 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewErgebnisATA1 As System.Windows.Forms.DataGridView
+    Friend WithEvents TemplateATA1 As ZedGraph.ZedGraphControl
+    Friend WithEvents TabPageAXIOUTPUT2_2 As System.Windows.Forms.TabPage
+    Friend WithEvents PanelZLD1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelZAD2 As System.Windows.Forms.Label
+    Friend WithEvents LabelZAD1 As System.Windows.Forms.Label
+    Friend WithEvents RadioButtonZLA2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonZAD1 As System.Windows.Forms.RadioButton
+    Friend WithEvents LabelZAD5 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxZLD1 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelZAD4 As System.Windows.Forms.Label
+    Friend WithEvents LabelZAD3 As System.Windows.Forms.Label
+    Friend WithEvents PanelZLZ1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelZAZ5 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxZLZ1 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelZAZ4 As System.Windows.Forms.Label
+    Friend WithEvents LabelZAZ3 As System.Windows.Forms.Label
+    Friend WithEvents RadioButtonZAZ2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonZAZ1 As System.Windows.Forms.RadioButton
+    Friend WithEvents LabelZAZ2 As System.Windows.Forms.Label
+    Friend WithEvents LabelZAZ1 As System.Windows.Forms.Label
+    Friend WithEvents LabelABT5 As System.Windows.Forms.Label
+    Friend WithEvents LabelABT9 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxAB12 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelABT6 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewErgebnisATA7 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewErgebnisATA10 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewErgebnisATA9 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewErgebnisATA8 As System.Windows.Forms.DataGridView
+
+End Class
