@@ -21,6 +21,9 @@ Public Class ApplicationFontCollection
 
     Public ReadOnly Property Families() As FontFamily()
         Get
+            ' libgdiplus cannot measure a family of a PrivateFontCollection, so off Windows the
+            ' installed family of the same name is handed out.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Return Array.ConvertAll(m_PrivateFonts.Families, Function(f) New FontFamily(f.Name))
             Return m_PrivateFonts.Families
         End Get
     End Property

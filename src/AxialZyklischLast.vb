@@ -84,16 +84,16 @@ Imports System.Drawing.Drawing2D
         ' Every cell is checked, including the header row and column.
         For i As Integer = 0 To DataTable.Rows.Count - 1 Step +1
             For j As Integer = 0 To DataTable.Columns.Count - 1 Step +1
-                If (Input.ueberpruefenFormat1(DataTable(i)(j))) Then
-                    DataTable(i)(j) = Input.ueberpruefenFormat2(DataTable(i)(j))
+                If (Input.ueberpruefenFormat1(DataTable.Rows(i)(j))) Then
+                    DataTable.Rows(i)(j) = Input.ueberpruefenFormat2(DataTable.Rows(i)(j))
                 Else
                     Output.AnalyseBeschreibung(EingabeForm, "Überprüfen Sie die Zyklenzahlen (Druck-Lastkollektive)!", MsgBoxStyle.Critical)
-                    DataTable(i)(j) = 0.0
+                    DataTable.Rows(i)(j) = 0.0
                 End If
                 ' The blank test runs after the format check here, so it only catches an empty
                 ' result from ueberpruefenFormat2.
-                If (DataTable(i)(j).ToString() = "") Then
-                    DataTable(i)(j) = 0.0
+                If (DataTable.Rows(i)(j).ToString() = "") Then
+                    DataTable.Rows(i)(j) = 0.0
                 End If
             Next
         Next
@@ -110,14 +110,14 @@ Imports System.Drawing.Drawing2D
 
         For i As Integer = 0 To DataTable.Rows.Count - 1 Step +1
             For j As Integer = 0 To DataTable.Columns.Count - 1 Step +1
-                If (Input.ueberpruefenFormat1(DataTable(i)(j))) Then
-                    DataTable(i)(j) = Input.ueberpruefenFormat2(DataTable(i)(j))
+                If (Input.ueberpruefenFormat1(DataTable.Rows(i)(j))) Then
+                    DataTable.Rows(i)(j) = Input.ueberpruefenFormat2(DataTable.Rows(i)(j))
                 Else
                     Output.AnalyseBeschreibung(EingabeForm, "Überprüfen Sie die Zyklenzahlen (Zug-Lastkollektive)!", MsgBoxStyle.Critical)
-                    DataTable(i)(j) = 0.0
+                    DataTable.Rows(i)(j) = 0.0
                 End If
-                If (DataTable(i)(j).ToString() = "") Then
-                    DataTable(i)(j) = 0.0
+                If (DataTable.Rows(i)(j).ToString() = "") Then
+                    DataTable.Rows(i)(j) = 0.0
                 End If
             Next
         Next
@@ -127,27 +127,27 @@ Imports System.Drawing.Drawing2D
 
         ' Blank cells become 0 before the format check, so an emptied cell is accepted without a
         ' message.
-        If (DataTable(Row)(Column).ToString() = "") Then
-            DataTable(Row)(Column) = 0.0
+        If (DataTable.Rows(Row)(Column).ToString() = "") Then
+            DataTable.Rows(Row)(Column) = 0.0
         End If
-        If (Input.ueberpruefenFormat1(DataTable(Row)(Column))) Then
-            DataTable(Row)(Column) = Input.ueberpruefenFormat2(DataTable(Row)(Column))
+        If (Input.ueberpruefenFormat1(DataTable.Rows(Row)(Column))) Then
+            DataTable.Rows(Row)(Column) = Input.ueberpruefenFormat2(DataTable.Rows(Row)(Column))
         Else
             Output.AnalyseBeschreibung(EingabeForm, "Überprüfen Sie die Zyklenzahlen (Druck-Lastkollektive)!", MsgBoxStyle.Critical)
-            DataTable(Row)(Column) = 0.0
+            DataTable.Rows(Row)(Column) = 0.0
         End If
 
     End Sub
     Public Sub ueberpruefenAxialZyklischZugLast(ByVal EingabeForm As ProjektMaske, ByRef DataTable As System.Data.DataTable, ByVal Column As Integer, ByVal Row As Integer)
 
-        If (DataTable(Row)(Column).ToString() = "") Then
-            DataTable(Row)(Column) = 0.0
+        If (DataTable.Rows(Row)(Column).ToString() = "") Then
+            DataTable.Rows(Row)(Column) = 0.0
         End If
-        If (Input.ueberpruefenFormat1(DataTable(Row)(Column))) Then
-            DataTable(Row)(Column) = Input.ueberpruefenFormat2(DataTable(Row)(Column))
+        If (Input.ueberpruefenFormat1(DataTable.Rows(Row)(Column))) Then
+            DataTable.Rows(Row)(Column) = Input.ueberpruefenFormat2(DataTable.Rows(Row)(Column))
         Else
             Output.AnalyseBeschreibung(EingabeForm, "Überprüfen Sie die Zyklenzahlen (Zug-Lastkollektive)!", MsgBoxStyle.Critical)
-            DataTable(Row)(Column) = 0.0
+            DataTable.Rows(Row)(Column) = 0.0
         End If
 
     End Sub
@@ -177,7 +177,7 @@ Imports System.Drawing.Drawing2D
                     ' Row 0 and column 0 are skipped because they hold the load headers. The
                     ' compression mean loads are negative by default and would fail this test. A
                     ' count of zero is accepted.
-                    If (CDbl(DataTable(i)(j)) < 0) Then
+                    If (CDbl(DataTable.Rows(i)(j)) < 0) Then
                         Output.AnalyseBeschreibung(EingabeForm, "Die Zyklenzahlen (Druck-Lastkollektive) müssen größer als 0 sein!", MsgBoxStyle.Critical)
                         Return False
                     End If
@@ -202,7 +202,7 @@ Imports System.Drawing.Drawing2D
 
             For i As Integer = 1 To DataTable.Rows.Count - 1 Step +1
                 For j As Integer = 1 To DataTable.Columns.Count - 1 Step +1
-                    If (CDbl(DataTable(i)(j)) < 0) Then
+                    If (CDbl(DataTable.Rows(i)(j)) < 0) Then
                         Output.AnalyseBeschreibung(EingabeForm, "Die Zyklenzahlen (Zug-Lastkollektive) müssen größer als 0 sein!", MsgBoxStyle.Critical)
                         Return False
                     End If
@@ -238,7 +238,7 @@ Imports System.Drawing.Drawing2D
         For i As Integer = 0 To DataTable.Rows.Count - 1 Step +1
             DruckPacketTable.Add(New List(Of Double))
             For j As Integer = 0 To DataTable.Columns.Count - 1 Step +1
-                DruckPacketTable(i).Add(DataTable(i)(j))
+                DruckPacketTable(i).Add(DataTable.Rows(i)(j))
             Next
         Next
 
@@ -262,7 +262,7 @@ Imports System.Drawing.Drawing2D
         For i As Integer = 0 To DataTable.Rows.Count - 1 Step +1
             ZugPacketTable.Add(New List(Of Double))
             For j As Integer = 0 To DataTable.Columns.Count - 1 Step +1
-                ZugPacketTable(i).Add(DataTable(i)(j))
+                ZugPacketTable(i).Add(DataTable.Rows(i)(j))
             Next
         Next
 
@@ -270,10 +270,10 @@ Imports System.Drawing.Drawing2D
     Public Sub speichernAxialZyklischDruckLast(ByVal EingabeForm As ProjektMaske, ByRef DataTable As System.Data.DataTable, ByVal Column As Integer, ByVal Row As Integer)
         ' Row and Column must lie inside the stored table, which must have the same shape as the
         ' grid.
-        DruckPacketTable(Row)(Column) = DataTable(Row)(Column)
+        DruckPacketTable(Row)(Column) = DataTable.Rows(Row)(Column)
     End Sub
     Public Sub speichernAxialZyklischZugLast(ByVal EingabeForm As ProjektMaske, ByRef DataTable As System.Data.DataTable, ByVal Column As Integer, ByVal Row As Integer)
-        ZugPacketTable(Row)(Column) = DataTable(Row)(Column)
+        ZugPacketTable(Row)(Column) = DataTable.Rows(Row)(Column)
     End Sub
 
     Public Sub aktualisierenAxialZyklischDruckLastTotal(ByVal EingabeForm As ProjektMaske, ByRef DataTable As System.Data.DataTable)
@@ -306,7 +306,7 @@ Imports System.Drawing.Drawing2D
             Next
             For i As Integer = 0 To DruckPacketTable.Count - 1 Step +1
                 For j As Integer = 0 To DruckPacketTable(0).Count - 1 Step +1
-                    DataTable(i)(j) = DruckPacketTable(i)(j)
+                    DataTable.Rows(i)(j) = DruckPacketTable(i)(j)
                 Next
             Next
         End If
@@ -340,7 +340,7 @@ Imports System.Drawing.Drawing2D
             Next
             For i As Integer = 0 To ZugPacketTable.Count - 1 Step +1
                 For j As Integer = 0 To ZugPacketTable(0).Count - 1 Step +1
-                    DataTable(i)(j) = ZugPacketTable(i)(j)
+                    DataTable.Rows(i)(j) = ZugPacketTable(i)(j)
                 Next
             Next
         End If
@@ -349,10 +349,10 @@ Imports System.Drawing.Drawing2D
     Public Sub aktualisierenAxialZyklischDruckLast(ByVal EingabeForm As ProjektMaske, ByRef DataTable As System.Data.DataTable, ByVal Column As Integer, ByVal Row As Integer)
         ' Row and Column must lie inside the stored table; the grid cell is overwritten with the
         ' stored value.
-        DataTable(Row)(Column) = DruckPacketTable(Row)(Column)
+        DataTable.Rows(Row)(Column) = DruckPacketTable(Row)(Column)
     End Sub
     Public Sub aktualisierenAxialZyklischZugLast(ByVal EingabeForm As ProjektMaske, ByRef DataTable As System.Data.DataTable, ByVal Column As Integer, ByVal Row As Integer)
-        DataTable(Row)(Column) = ZugPacketTable(Row)(Column)
+        DataTable.Rows(Row)(Column) = ZugPacketTable(Row)(Column)
     End Sub
 
     Public Sub Druckschwelllast(ByVal EingabeForm As ProjektMaske, ByVal e As Windows.Forms.DataGridViewCell)

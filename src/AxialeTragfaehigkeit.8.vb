@@ -18,7 +18,7 @@ Partial Public Class AxialeTragfaehigkeit
     Sub aktualisierenBodenAxialCellZeile(ByVal EingabeForm As ProjektMaske, ByVal SchichtNummer As Integer)
 
         '******************Sprache***********************//
-        Dim _Sprache As Boolean = Input.PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Sprache()
+        Dim _Sprache As Boolean = Input.PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Sprache
 
         ' Column 0 shows the 1-based layer number, so row 0 displays 1. It is written on every
         ' path, including codes that match no branch.

@@ -239,7 +239,7 @@ Module Balkenmodelle
     ''' Assembles a bending-only pile with two DOFs per node, lateral then rotation. The matrix has
     ''' kl.length*2 rows, and no axial DOF is present.
     ''' </summary>
-    Public Function getKred4X4(ByVal EA As List(Of Double), ByVal EI As List(Of Double), ByVal LeVector As Vector, ByVal kl As Vector, ByVal Displacement As Double, ByVal Rotation As Double) As Matrix
+    Public Function getKred4X4(ByVal EA As List(Of Double), ByVal EI As List(Of Double), ByVal LeVector As Vector, ByVal kl As Vector, Optional ByVal Displacement As Double = 0, Optional ByVal Rotation As Double = 0) As Matrix
 
         Dim k As New Matrix(kl.length * 2) 'k(i,j)
         Dim n As Integer = 0
@@ -285,7 +285,7 @@ Module Balkenmodelle
     ''' <summary>
     ''' Shear-flexible version of getKred4X4, with the same layout, springs and head stiffness.
     ''' </summary>
-    Public Function getKredT4X4(ByVal EA As List(Of Double), ByVal EI As List(Of Double), ByVal GA As List(Of Double), ByVal LeVector As Vector, ByVal kl As Vector, ByVal Displacement As Double, ByVal Rotation As Double) As Matrix
+    Public Function getKredT4X4(ByVal EA As List(Of Double), ByVal EI As List(Of Double), ByVal GA As List(Of Double), ByVal LeVector As Vector, ByVal kl As Vector, Optional ByVal Displacement As Double = 0, Optional ByVal Rotation As Double = 0) As Matrix
         Dim k As New Matrix(kl.length * 2) 'k(i,j)
         Dim n As Integer = 0
 

@@ -127,11 +127,11 @@ Public Class EAPDruckMatrix3DAeqZyklenanzahlBerechnung
             Next
             For i = 0 To MatrixAeqZyklenanzahl3D(NummerTabelle).countRow - 1
                 For j = 0 To MatrixAeqZyklenanzahl3D(NummerTabelle).countColumn - 1
-                    DataTable(i)(j) = MatrixAeqZyklenanzahl3D(NummerTabelle).getElement(i, j)
+                    DataTable.Rows(i)(j) = MatrixAeqZyklenanzahl3D(NummerTabelle).getElement(i, j)
                 Next
             Next
             ' Cell (0,0) is the header corner. It gets the depth at the same index as the matrix.
-            DataTable(0)(0) = "Tiefe = " & TiefeZVektor.getElement(NummerTabelle).ToString
+            DataTable.Rows(0)(0) = "Tiefe = " & TiefeZVektor.getElement(NummerTabelle).ToString
         End If
 
     End Sub

@@ -81,10 +81,10 @@ Public Class EAPDruckMatrix3DReduktionFakBerechnung
             Next
             For i = 0 To MatrixReduktionFak3D(NummerTabelle).countRow - 1
                 For j = 0 To MatrixReduktionFak3D(NummerTabelle).countColumn - 1
-                    DataTable(i)(j) = MatrixReduktionFak3D(NummerTabelle).getElement(i, j)
+                    DataTable.Rows(i)(j) = MatrixReduktionFak3D(NummerTabelle).getElement(i, j)
                 Next
             Next
-            DataTable(0)(0) = "Tiefe = " & TiefeZVektor.getElement(NummerTabelle).ToString
+            DataTable.Rows(0)(0) = "Tiefe = " & TiefeZVektor.getElement(NummerTabelle).ToString
         End If
 
     End Sub

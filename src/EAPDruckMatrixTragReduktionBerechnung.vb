@@ -136,7 +136,7 @@ Public Class EAPDruckMatrixTragReduktionBerechnung
             Next
             For row As Integer = 0 To Me.MatrixTragReduktion.Count - 1
                 For column As Integer = 0 To Me.MatrixTragReduktion(0).Count - 1
-                    DataTable(row)(column) = Me.MatrixTragReduktion(row)(column)
+                    DataTable.Rows(row)(column) = Me.MatrixTragReduktion(row)(column)
                 Next
             Next
         End If

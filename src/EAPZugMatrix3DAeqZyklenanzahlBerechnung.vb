@@ -244,12 +244,12 @@ Public Class EAPZugMatrix3DAeqZyklenanzahlBerechnung
                 ' Cell (0,0) is overwritten afterwards with the depth label, so its matrix
                 ' value does not appear in the table.
                 For j As Integer = 0 To Me.MatrixAeqZyklenanzahl3D(NummerTabelle).countColumn - 1
-                    DataTable(i)(j) = Me.MatrixAeqZyklenanzahl3D(NummerTabelle).getElement(i, j)
+                    DataTable.Rows(i)(j) = Me.MatrixAeqZyklenanzahl3D(NummerTabelle).getElement(i, j)
                 Next
             Next
 
             '*** Hinzufüngung der Name Tabelle 
-            DataTable(0)(0) = "Tiefe = " & TiefeZVector.getElement(NummerTabelle).ToString
+            DataTable.Rows(0)(0) = "Tiefe = " & TiefeZVector.getElement(NummerTabelle).ToString
 
         End If
 

@@ -100,10 +100,10 @@
 
         For i = 0 To MatrixReduktionFak3D.Item(NummerTabelle).countRow - 1
             For j = 0 To MatrixReduktionFak3D.Item(NummerTabelle).countColumn - 1
-                DataTable(i).Item(j) = MatrixReduktionFak3D.Item(NummerTabelle).getElement(i, j)
+                DataTable.Rows(i).Item(j) = MatrixReduktionFak3D.Item(NummerTabelle).getElement(i, j)
             Next
         Next
-        DataTable(0).Item(0) = "Tiefe =" + " " + TiefeZVector.getElement(NummerTabelle).ToString
+        DataTable.Rows(0).Item(0) = "Tiefe =" + " " + TiefeZVector.getElement(NummerTabelle).ToString
 
     End Sub
 #End Region

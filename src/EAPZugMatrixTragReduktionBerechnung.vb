@@ -181,7 +181,7 @@
 
         For i = 0 To MatrixTragReduktion.Count - 1
             For j = 0 To MatrixTragReduktion(0).Count - 1
-                DataTable(i).Item(j) = MatrixTragReduktion(i).Item(j)
+                DataTable.Rows(i).Item(j) = MatrixTragReduktion(i).Item(j)
             Next
         Next
 

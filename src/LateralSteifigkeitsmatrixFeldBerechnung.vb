@@ -1162,9 +1162,9 @@ Public Class LateralSteifigkeitsmatrixFeldBerechnung
                 ' NaN marks header corners and failed or rejected cells. These are shown as a
                 ' blank.
                 If Double.IsNaN(KFeld(i)(j)) = False Then
-                    DataTable(i)(j) = KFeld(i)(j)
+                    DataTable.Rows(i)(j) = KFeld(i)(j)
                 Else
-                    DataTable(i)(j) = " "
+                    DataTable.Rows(i)(j) = " "
                 End If
             Next
         Next

@@ -286,7 +286,7 @@ Public Class MatrixTragReduktionBerechnung
                 For j = 0 To MatrixTragReduktion(0).Count - 1
                     ' NaN cells from the capacity checks are written to the table as well. The
                     ' untyped columns store each value as text.
-                    DataTable(i)(j) = MatrixTragReduktion(i)(j)
+                    DataTable.Rows(i)(j) = MatrixTragReduktion(i)(j)
                 Next
             Next
 

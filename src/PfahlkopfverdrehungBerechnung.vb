@@ -74,8 +74,8 @@ Public Class PfahlkopfverdrehungBerechnung
             EsVector = DiscretizationVerformung.getEsVector(VerEffStressVector)
             G0Vector = DiscretizationVerformung.getG0Vector(VerEffStressVector)
             PilePuVector = DiscretizationVerformung.getPilePuVector(VerEffStressVector, CukVector)
-            PilePuCFVector = DiscretizationVerformung.Blank
-            PilePRestVector = DiscretizationVerformung.Blank
+            PilePuCFVector = DiscretizationVerformung.get_Blank()
+            PilePRestVector = DiscretizationVerformung.get_Blank()
             EphkSwitchList = DiscretizationVerformung.getEphkSwitch_Blank()
             EA = FiniteElemente.getEA()
             EI = FiniteElemente.getEI()
@@ -134,9 +134,9 @@ Public Class PfahlkopfverdrehungBerechnung
             ' s counts the inner iterations for the current length only. It is also used in the
             ' log message and in the outer loop condition.
             s = 0
-            SFpyBend = DiscretizationVerformung.One
+            SFpyBend = DiscretizationVerformung.get_One()
             SFpyTip = FaktorThieken.getSFpyTip(TiefeZVector, pilepvector)
-            SFpyTotal = DiscretizationVerformung.One
+            SFpyTotal = DiscretizationVerformung.get_One()
             FaktorThieken.DrehenTiefe1ZY0In = TiefeZVector.getElement(TiefeZVector.Count - 1)
             FaktorThieken.DrehenTiefe1ZY0 = TiefeZVector.getElement(TiefeZVector.Count - 1)
             ' Both DrehenTiefe1ZY0 values start at the tip depth, so their difference is zero at

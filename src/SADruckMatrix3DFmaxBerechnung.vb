@@ -183,13 +183,13 @@ Public Class SADruckMatrix3DFmaxBerechnung
             For i = 0 To MatrixFmax3D(NummerTabelle).countRow - 1
                 For j = 0 To MatrixFmax3D(NummerTabelle).countColumn - 1
                     ' The columns are added without a type, so each Double is stored as text.
-                    DataTable(i)(j) = MatrixFmax3D(NummerTabelle).getElement(i, j)
+                    DataTable.Rows(i)(j) = MatrixFmax3D(NummerTabelle).getElement(i, j)
                 Next
             Next
 
             ' The top-left header cell is overwritten with the depth label, so NummerTabelle must
             ' also be a valid index into TiefeZVector.
-            DataTable(0)(0) = "Tiefe = " & VektorTiefe.getElement(NummerTabelle).ToString
+            DataTable.Rows(0)(0) = "Tiefe = " & VektorTiefe.getElement(NummerTabelle).ToString
         End If
     End Sub
 

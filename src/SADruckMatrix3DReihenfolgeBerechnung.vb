@@ -153,7 +153,7 @@ Public Class SADruckMatrix3DReihenfolgeBerechnung
                 For j = 0 To MatrixReihenfolge3D(NummerTabelle).countColumn - 1
                     ' The indices are swapped because of the transposition, so (i, j) in the
                     ' matrix lands in row j, column i.
-                    DataTable(j)(i) = MatrixReihenfolge3D(NummerTabelle).getElement(i, j)
+                    DataTable.Rows(j)(i) = MatrixReihenfolge3D(NummerTabelle).getElement(i, j)
                 Next
             Next
 

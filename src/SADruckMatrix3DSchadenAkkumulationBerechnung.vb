@@ -145,7 +145,7 @@ Public Class SADruckMatrix3DSchadenAkkumulationBerechnung
                 For j = 0 To Matrix3DSchadenAkkumulation(NummerTabelle).countColumn - 1
                     ' The indices are swapped because of the transposition, so (i, j) in the
                     ' matrix lands in row j, column i.
-                    DataTable(j)(i) = Matrix3DSchadenAkkumulation(NummerTabelle).getElement(i, j)
+                    DataTable.Rows(j)(i) = Matrix3DSchadenAkkumulation(NummerTabelle).getElement(i, j)
                 Next
             Next
 

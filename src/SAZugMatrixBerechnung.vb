@@ -84,11 +84,11 @@ Public Class SAZugMatrix3DFmaxBerechnung
             Next
             For i1 As Integer = 0 To MatrixFmax3D(NummerTabelle).countRow - 1 Step 1
                 For i2 As Integer = 0 To MatrixFmax3D(NummerTabelle).countColumn - 1 Step 1
-                    DataTable(i1)(i2) = MatrixFmax3D(NummerTabelle).getElement(i1, i2)
+                    DataTable.Rows(i1)(i2) = MatrixFmax3D(NummerTabelle).getElement(i1, i2)
                 Next
             Next
             ' Cell (0,0) holds no header, so it shows the depth label for this table index.
-            DataTable(0)(0) = "Tiefe = " & Tiefe.getElement(NummerTabelle).ToString
+            DataTable.Rows(0)(0) = "Tiefe = " & Tiefe.getElement(NummerTabelle).ToString
         End If
     End Sub
 #End Region
@@ -174,7 +174,7 @@ Public Class SAZugMatrix3DReihenfolgeBerechnung
             Next
             For i1 As Integer = 0 To MatrixReihenfolge3D(NummerTabelle).countRow - 1 Step 1
                 For i2 As Integer = 0 To MatrixReihenfolge3D(NummerTabelle).countColumn - 1 Step 1
-                    DataTable(i2)(i1) = MatrixReihenfolge3D(NummerTabelle).getElement(i1, i2)
+                    DataTable.Rows(i2)(i1) = MatrixReihenfolge3D(NummerTabelle).getElement(i1, i2)
                 Next
             Next
         End If
@@ -242,7 +242,7 @@ Public Class SAZugMatrix3DSchadenAkkumulationBerechnung
             Next
             For i1 As Integer = 0 To Matrix3DSchadenAkkumulation(NummerTabelle).countRow - 1 Step 1
                 For i2 As Integer = 0 To Matrix3DSchadenAkkumulation(NummerTabelle).countColumn - 1 Step 1
-                    DataTable(i2)(i1) = Matrix3DSchadenAkkumulation(NummerTabelle).getElement(i1, i2)
+                    DataTable.Rows(i2)(i1) = Matrix3DSchadenAkkumulation(NummerTabelle).getElement(i1, i2)
                 Next
             Next
         End If

@@ -188,9 +188,9 @@ Module Sprache
         ' Font and text are set together, and the German routine sets the same font, size 11.
         ' Switching language therefore never leaves this label in another font. The Chr codes in
         ' the text are identical in both languages.
-        EingabeForm.LabelABV3.Font = New Font(My.Application.Fonts.Families.Item(0), 11, FontStyle.Regular)
+        EingabeForm.LabelABV3.Font = New Font(My.Application.Fonts.Families(0), 11, FontStyle.Regular)
         EingabeForm.LabelABV3.Text = "API t" & Chr(207) & Chr(225) & Chr(209) & " :"
-        EingabeForm.CheckBoxABV1.Font = New Font(My.Application.Fonts.Families.Item(0), 11, FontStyle.Regular)
+        EingabeForm.CheckBoxABV1.Font = New Font(My.Application.Fonts.Families(0), 11, FontStyle.Regular)
         EingabeForm.CheckBoxABV1.Text = "F" & Chr(221) & Chr(219) & Chr(211) & " in Q-z - Curves"
         EingabeForm.LabelAB1.Text = "Settings:"
         EingabeForm.CheckBoxAB1.Text = "Pile-Weight"
@@ -212,21 +212,21 @@ Module Sprache
         EingabeForm.LabelAT2.Location = New Point(92, 40)
         ' The size 10 font from My.Application.Fonts is set in both languages for every partial
         ' safety factor label, so a switch does not change its look.
-        EingabeForm.LabelAT2.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT2.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT2.Text = "Compression Resistance (" & "" & ChrW(947) & Chr(211) & "" & "):"
-        EingabeForm.LabelAT3.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT3.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT3.Text = "Tension Resistance (" & "" & ChrW(947) & Chr(209) & Chr(219) & Chr(211) & "" & "):"
         EingabeForm.LabelAT12.Text = "Default Values: BS-P"
         EingabeForm.LabelAT4.Location = New Point(134, 105)
-        EingabeForm.LabelAT4.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT4.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT4.Text = "Permanent Effect (" & "" & ChrW(947) & Chr(222) & "" & "):"
         EingabeForm.LabelAT5.Location = New Point(47, 135)
-        EingabeForm.LabelAT5.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT5.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT5.Text = "Favourable Permanent Effect (" & "" & ChrW(947) & Chr(222) & Chr(219) & Chr(221) & Chr(201) & Chr(224) & "" & "):"
         ' The longer German text moves LabelAT6 to x = 9, against x = 65 in English, which is 56
         ' px further left at the same y of 165.
         EingabeForm.LabelAT6.Location = New Point(65, 165)
-        EingabeForm.LabelAT6.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT6.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT6.Text = "Unfavourable Variable Effect (" & "" & ChrW(947) & Chr(206) & "" & "):"
         ' The check box moves to x = 140 in English and x = 90 in German at y = 200. The trailing
         ' spaces in the text are kept the same in both languages.
@@ -283,14 +283,14 @@ Module Sprache
         ' LabelLT2, LabelLT3 and LabelLT4 each have an English and a German x value, here 140
         ' against 159. Each font is set again at size 10.
         EingabeForm.LabelLT2.Location = New Point(140, 40)
-        EingabeForm.LabelLT2.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelLT2.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelLT2.Text = "Soil Resistance (" & "" & ChrW(947) & Chr(237) & "" & "):"
         EingabeForm.LabelLT8.Text = "Default Values: BS-P"
         EingabeForm.LabelLT3.Location = New Point(130, 105)
-        EingabeForm.LabelLT3.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelLT3.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelLT3.Text = "Permanent Effect (" & "" & ChrW(947) & Chr(222) & "" & "):"
         EingabeForm.LabelLT4.Location = New Point(60, 135)
-        EingabeForm.LabelLT4.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelLT4.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelLT4.Text = "Unfavourable Variable Effect (" & "" & ChrW(947) & Chr(206) & "" & "):"
         EingabeForm.LabelLG1.Text = "Load-Displacement Curve / Stiffness Matrix (Single):"
         EingabeForm.LabelLG2.Location = New Point(52, 36)
@@ -310,17 +310,17 @@ Module Sprache
         EingabeForm.LabelLSF41.Text = "Stiffness Matrix (Field):"
         ' The six stiffness matrix labels all get a size 11.25 font in both languages before their
         ' text is set.
-        EingabeForm.LabelLSF42.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF42.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF42.Text = "H" & Chr(208) & Chr(211) & Chr(193) & Chr(207) & Chr(211) & ":"
-        EingabeForm.LabelLSF43.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF43.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF43.Text = "M" & Chr(208) & Chr(211) & Chr(193) & Chr(207) & Chr(211) & ":"
-        EingabeForm.LabelLSF44.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF44.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF44.Text = "H" & Chr(231) & Chr(201) & Chr(226) & ":"
-        EingabeForm.LabelLSF45.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF45.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF45.Text = "M" & Chr(231) & Chr(201) & Chr(226) & ":"
-        EingabeForm.LabelLSF46.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF46.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF46.Text = "Number:"
-        EingabeForm.LabelLSF47.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF47.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF47.Text = "Number:"
     End Sub
     Public Sub EnglischSpracheLateralBodenkennwerteIn2(ByVal EingabeForm As ProjektMaske)
@@ -599,9 +599,9 @@ Module Sprache
         EingabeForm.LabelABT7.Text = "Spitzenwiderstand:"
         EingabeForm.LabelABV1.Text = "Axiale Verschiebung:"
         EingabeForm.LabelABV2.Text = "API (Verhalten):"
-        EingabeForm.LabelABV3.Font = New Font(My.Application.Fonts.Families.Item(0), 11, FontStyle.Regular)
+        EingabeForm.LabelABV3.Font = New Font(My.Application.Fonts.Families(0), 11, FontStyle.Regular)
         EingabeForm.LabelABV3.Text = "API t" & Chr(207) & Chr(225) & Chr(209) & " :"
-        EingabeForm.CheckBoxABV1.Font = New Font(My.Application.Fonts.Families.Item(0), 11, FontStyle.Regular)
+        EingabeForm.CheckBoxABV1.Font = New Font(My.Application.Fonts.Families(0), 11, FontStyle.Regular)
         EingabeForm.CheckBoxABV1.Text = "F" & Chr(221) & Chr(219) & Chr(211) & " in Q-z - Kurven"
         EingabeForm.LabelAB1.Text = "Einstellungen:"
         EingabeForm.CheckBoxAB1.Text = "Pfahlgewicht"
@@ -618,19 +618,19 @@ Module Sprache
         EingabeForm.CheckBoxAS2.Text = "Spitzendruckabminderung-Unten"
         EingabeForm.LabelAT1.Text = "Teilsicherheitsbeiwerte (GEO-2):"
         EingabeForm.LabelAT2.Location = New Point(113, 40)
-        EingabeForm.LabelAT2.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT2.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT2.Text = "Druckpfahlwiderstand (" & "" & ChrW(947) & Chr(211) & "" & "):"
-        EingabeForm.LabelAT3.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT3.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT3.Text = "Zugpfahlwiderstand (" & "" & ChrW(947) & Chr(209) & Chr(219) & Chr(211) & "" & "):"
         EingabeForm.LabelAT12.Text = "Standardwerte: BS-P"
         EingabeForm.LabelAT4.Location = New Point(115, 105)
-        EingabeForm.LabelAT4.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT4.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT4.Text = "Ständige Einwirkung (" & "" & ChrW(947) & Chr(222) & "" & "):"
         EingabeForm.LabelAT5.Location = New Point(43, 135)
-        EingabeForm.LabelAT5.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT5.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT5.Text = "Günstige ständige Einwirkung (" & "" & ChrW(947) & Chr(222) & Chr(219) & Chr(221) & Chr(201) & Chr(224) & "" & "):"
         EingabeForm.LabelAT6.Location = New Point(9, 165)
-        EingabeForm.LabelAT6.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelAT6.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelAT6.Text = "Ungünstige veränderliche Einwirkung (" & "" & ChrW(947) & Chr(206) & "" & "):"
 
         EingabeForm.CheckBoxAT01.Location = New Point(90, 200)
@@ -659,14 +659,14 @@ Module Sprache
         EingabeForm.LabelLB4.Text = "Geschichteter Boden:"
         EingabeForm.LabelLT1.Text = "Teilsicherheitsbeiwerte (GEO-2):"
         EingabeForm.LabelLT2.Location = New Point(159, 40)
-        EingabeForm.LabelLT2.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelLT2.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelLT2.Text = "Erdwiderstand (" & "" & ChrW(947) & Chr(237) & "" & "):"
         EingabeForm.LabelLT8.Text = "Standardwerte: BS-P"
         EingabeForm.LabelLT3.Location = New Point(121, 105)
-        EingabeForm.LabelLT3.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelLT3.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelLT3.Text = "Ständige Einwirkung (" & "" & ChrW(947) & Chr(222) & "" & "):"
         EingabeForm.LabelLT4.Location = New Point(14, 135)
-        EingabeForm.LabelLT4.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+        EingabeForm.LabelLT4.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
         EingabeForm.LabelLT4.Text = "Ungünstige veränderliche Einwirkung (" & "" & ChrW(947) & Chr(206) & "" & "):"
         EingabeForm.LabelLG1.Text = "Last-Verschiebungslinie / Steifigkeitsmatrix (Single):"
         EingabeForm.LabelLG2.Location = New Point(38, 36)
@@ -682,17 +682,17 @@ Module Sprache
         EingabeForm.RadioButtonLK1.Text = "globalem Kolkniveau"
         EingabeForm.RadioButtonLK2.Text = "lokalem Kolkniveau"
         EingabeForm.LabelLSF41.Text = "Steifigkeitsmatrix (Feld):"
-        EingabeForm.LabelLSF42.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF42.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF42.Text = "H" & Chr(208) & Chr(211) & Chr(193) & Chr(207) & Chr(211) & ":"
-        EingabeForm.LabelLSF43.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF43.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF43.Text = "M" & Chr(208) & Chr(211) & Chr(193) & Chr(207) & Chr(211) & ":"
-        EingabeForm.LabelLSF44.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF44.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF44.Text = "H" & Chr(231) & Chr(201) & Chr(226) & Chr(225) & ":"
-        EingabeForm.LabelLSF45.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF45.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF45.Text = "M" & Chr(231) & Chr(201) & Chr(226) & Chr(225) & ":"
-        EingabeForm.LabelLSF46.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF46.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF46.Text = "Anzahl:"
-        EingabeForm.LabelLSF47.Font = New Font(My.Application.Fonts.Families.Item(0), 11.25, FontStyle.Regular)
+        EingabeForm.LabelLSF47.Font = New Font(My.Application.Fonts.Families(0), 11.25, FontStyle.Regular)
         EingabeForm.LabelLSF47.Text = "Anzahl:"
     End Sub
     ''' <summary>

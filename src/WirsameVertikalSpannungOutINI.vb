@@ -34,7 +34,7 @@ Module WirsameVertikalSpannungOutINI
             .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             ' The header font uses the first family in the application fonts, so that collection
             ' must not be empty.
-            .HeaderCell.Style.Font = New Font(My.Application.Fonts.Families.Item(0), 10, FontStyle.Regular)
+            .HeaderCell.Style.Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle.Regular)
             .SortMode = DataGridViewColumnSortMode.NotSortable
             If DataPropertyName = "WVS1" Then
                 .DefaultCellStyle.Format = "d"
