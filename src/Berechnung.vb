@@ -52,6 +52,11 @@ Public Class Berechnung
     Public SigmaVertikalKolkung As List(Of Vector)
 
     ''' <summary>
+    ''' The form the running calculation was started from; the notes of the table builders go to it.
+    ''' </summary>
+    <NonSerialized()> Private EingabeForm As ProjektMaske
+
+    ''' <summary>
     ''' When set, Ausfuehrung adds a soil boundary at pile toe minus 0.1 D only while the tables are
     ''' built.
     ''' </summary>
@@ -127,6 +132,7 @@ Public Class Berechnung
     ''' PROJEKTNEW.Berechnung.
     ''' </summary>
     Public Sub Ausfuehrung(ByVal EingabeForm As ProjektMaske)
+        Me.EingabeForm = EingabeForm
         Dim Berechnungsverfahren As Berechnungsverfahren = PROJEKTNEW.Eingabedaten.Berechnungsverfahren
         Dim pfahlUT As List(Of Double) = PROJEKTNEW.Eingabedaten.Pfahleigenschaften.Pfahlsektion.pfahlUT
         Dim VerformungsBerechnung As VerformungsBerechnung = PROJEKTNEW.Berechnung.VerformungsBerechnung
@@ -582,9 +588,9 @@ Public Class Berechnung
         ' to it (see delta). The tables are still returned.
         If TragfaehigkeitKennwerte(0).getElement(TragfaehigkeitKennwerte(0).length - 1) < pfahlUT(pfahlUT.Count - 1) Then
             If Sprache = True Then
-                Output.AnalyseBeschreibung(ProjektMaske, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
             Else
-                Output.AnalyseBeschreibung(ProjektMaske, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
             End If
         End If
 
@@ -627,9 +633,9 @@ Public Class Berechnung
 
         If BodenZ > pfahlsektion.pfahlUT(pfahlsektion.pfahlUT.Count - 1) Then
             If Sprache = True Then
-                Output.AnalyseBeschreibung(ProjektMaske, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
             Else
-                Output.AnalyseBeschreibung(ProjektMaske, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
             End If
         End If
 
@@ -907,9 +913,9 @@ Public Class Berechnung
         Next
         If VerformungPfahlKennwerte(0).getElement(VerformungPfahlKennwerte(0).length - 1) < pfahlUT(pfahlUT.Count - 1) Then
             If Sprache = True Then
-                Output.AnalyseBeschreibung(ProjektMaske, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
             Else
-                Output.AnalyseBeschreibung(ProjektMaske, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
             End If
         End If
         Return VerformungPfahlKennwerte
@@ -924,9 +930,9 @@ Public Class Berechnung
         Dim Sprache = PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Sprache
         If BodenZ > pfahlsektion.pfahlUT(pfahlsektion.pfahlUT.Count - 1) Then
             If Sprache = True Then
-                Output.AnalyseBeschreibung(ProjektMaske, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Überprüfen Sie die Anzahl der Elemente (Diskretisierung)!", MsgBoxStyle.Information)
             Else
-                Output.AnalyseBeschreibung(ProjektMaske, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
+                Output.AnalyseBeschreibung(Me.EingabeForm, "Check the number of increments (discretization)!", MsgBoxStyle.Information)
             End If
         End If
 

@@ -15,8 +15,8 @@ Module LateralGrenzzustandOut
         ' Draws only when GEO-2 was both chosen in the input and actually run. VB "And" does not
         ' short-circuit, so both flags are always read.
         If PROJEKTNEW.Eingabedaten.Berechnungsverfahren.lateralNachweisGEO2 And PROJEKTNEW.Berechnung.LateralNachweisGEO2Execute Then
-            ' Builds the grid layout first, because the table step writes straight into row 0,
-            ' columns 0 to 6, without adding rows.
+            ' Builds the grid layout first, because the table step writes into row 0, columns 0
+            ' to 6.
             LateraleGrenzzustandErgebnisKomponente(Eingabeform)
             LateraleGrenzzustandErgebnisTabelleDarstellung(Eingabeform, i)
             LateraleGrenzzustandErgebnisGrafikDarstellung(Eingabeform, i)
@@ -25,6 +25,7 @@ Module LateralGrenzzustandOut
     Public Sub LateraleGrenzzustandErgebnisTabelleDarstellung(ByVal EingabeForm As ProjektMaske, ByVal i As Integer)
         Dim GrenzzustandLateralBerechnung As LateralGrenzzustandBerechnung = PROJEKTNEW.Berechnung.LateralGrenzzustandBerechnung
         ' The GEO-2 result always fills a single row, so its number is fixed at 1.
+        EingabeForm.DataGridViewErgebnisLVG1.Rows.Add()
         EingabeForm.DataGridViewErgebnisLVG1.Item(0, 0).Value = 1
         EingabeForm.DataGridViewErgebnisLVG1.Item(1, 0).Value = GrenzzustandLateralBerechnung.ZGeo2(i).ToString
         ' The accumulated vectors hold running sums over depth, so the last element is the total

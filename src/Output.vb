@@ -229,14 +229,10 @@ Module Output
 
     End Sub
 
-    ''' <summary>
-    ''' The q-z page has its own ...Sauber call but is passed NummerGrafikTZKurven, the same number
-    ''' as the t-z page.
-    ''' </summary>
     Public Sub MaskeOutputLadenTabPageAXIOUTPUT5_2(ByVal EingabeForm As ProjektMaske)
 
         Call Axialtz_Qz_KurvenOut.projektQZKurvenSauber(EingabeForm)
-        Call Axialtz_Qz_KurvenOut.QZKurvenErgebnisDarstellung(EingabeForm, Axialtz_Qz_KurvenOut.NummerGrafikTZKurven)
+        Call Axialtz_Qz_KurvenOut.QZKurvenErgebnisDarstellung(EingabeForm, Axialtz_Qz_KurvenOut.NummerGrafikQZKurven)
 
     End Sub
 

@@ -112,6 +112,10 @@ Partial Public Class ProjektMaske
                 End If
             End If
 
+        Else
+            ' Without activation nothing was built: the program ends here, and no empty main window
+            ' is left open.
+            End
         End If
     End Sub
 

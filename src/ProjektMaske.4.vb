@@ -589,6 +589,16 @@ Partial Public Class ProjektMaske
 
 #Region "Boden"
 #Region "B1-Schichtenaufbau"
+    ' The combo box of the method column stores each choice through the current soil object.
+    Private Sub dataGridView3_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView3.EditingControlShowing
+        If TypeOf e.Control Is ComboBox Then
+            RemoveHandler CType(e.Control, ComboBox).SelectionChangeCommitted, AddressOf bodenAxialComboBox_SelectionChangeCommitted
+            AddHandler CType(e.Control, ComboBox).SelectionChangeCommitted, AddressOf bodenAxialComboBox_SelectionChangeCommitted
+        End If
+    End Sub
+    Private Sub bodenAxialComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
+        PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.selectedIndexChangedBodenAxialComboBox(sender, e)
+    End Sub
     Private Sub dataGridView3_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView3.CellEndEdit
 
         ' CurrentCellAddress.X is the column index. Edits in column 1 are neither checked nor

@@ -52,6 +52,16 @@ Partial Public Class ProjektMaske
 
 #Region " DataGridView "
 
+    ' The combo box of the method column stores each choice through the current soil object.
+    Private Sub dataGridView4_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView4.EditingControlShowing
+        If TypeOf e.Control Is ComboBox Then
+            RemoveHandler CType(e.Control, ComboBox).SelectionChangeCommitted, AddressOf bodenLateralComboBox_SelectionChangeCommitted
+            AddHandler CType(e.Control, ComboBox).SelectionChangeCommitted, AddressOf bodenLateralComboBox_SelectionChangeCommitted
+        End If
+    End Sub
+    Private Sub bodenLateralComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
+        PROJEKTNEW.Eingabedaten.Bodenschicht.Verformung.selectedIndexChangedBodenLateralComboBox(sender, e)
+    End Sub
     Private Sub dataGridView4_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.CellEndEdit
         ' Edits in column 1 are ignored completely: nothing is checked, stored or refreshed.
         If DataGridView4.CurrentCellAddress.X <> 1 Then

@@ -1,0 +1,61 @@
+Imports System.Reflection
+Imports System.Runtime.Serialization
+Imports SytaTia
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Builds the main window as the licensed branch of ProjektMaske.New does, without the licence
+''' check, and closes the program's modal message boxes so that no test blocks on one.
+''' </summary>
+Public Module Hauptfenster
+
+    Private ReadOnly Alle As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    ''' <summary>The texts of the message boxes closed since the last ErstelleProjektMaske.</summary>
+    Public Meldungen As New List(Of String)
+
+    Private WithEvents MeldungenSchliessen As Timer
+
+    ''' <summary>
+    ''' The form object with its base Form constructor, InitializeComponent and the lines that
+    ''' follow it in the licensed branch. It becomes My.Forms.ProjektMaske of this thread, the
+    ''' instance that the non-form code reaches.
+    ''' </summary>
+    Public Function ErstelleProjektMaske() As ProjektMaske
+        Dim anwendung = Global.SytaTia.My.MyProject.Application
+        If anwendung.Fonts.Families.Length = 0 Then anwendung.Fonts.AddMemoryFont(Global.SytaTia.My.Resources.DejaVuSans)
+        Meldungen.Clear()
+        If MeldungenSchliessen Is Nothing Then
+            MeldungenSchliessen = New Timer With {.Interval = 50}
+            MeldungenSchliessen.Start()
+        End If
+
+        Dim form As ProjektMaske = FormatterServices.GetUninitializedObject(GetType(ProjektMaske))
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(form, Nothing)
+        form.SaveFileDialog = New SaveFileDialog
+        form.OpenFileDialog = New OpenFileDialog
+        Control.CheckForIllegalCrossThreadCalls = False
+        GetType(ProjektMaske).GetMethod("InitializeComponent", Alle).Invoke(form, Nothing)
+        form.TabControlAxialeVerformung.TabPages.Remove(form.TabPageAXIOUTPUT4_3)
+        form.TabControlLateraleVerformung.TabPages.Remove(form.TabPageLATOUTPUT1_5)
+        TabPageInLoeschen(form)
+        TabPageOutLoeschen(form)
+
+        Dim formulare = GetType(Global.SytaTia.My.MyProject).GetProperty("Forms", Alle).GetValue(Nothing)
+        formulare.GetType().GetField("m_ProjektMaske", Alle).SetValue(formulare, form)
+        form.Show()
+        Return form
+    End Function
+
+    ''' <summary>Closes every open message box and keeps its text.</summary>
+    Private Sub MeldungenSchliessen_Tick(sender As Object, e As EventArgs) Handles MeldungenSchliessen.Tick
+        For Each offen As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If offen.GetType().Name = "MessageBoxForm" Then
+                Meldungen.Add(offen.GetType().GetField("msgbox_text", Alle)?.GetValue(offen))
+                offen.Close()
+            End If
+        Next
+    End Sub
+
+End Module
