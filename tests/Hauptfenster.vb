@@ -26,6 +26,7 @@ Public Module Hauptfenster
         Dim anwendung = Global.SytaTia.My.MyProject.Application
         If anwendung.Fonts.Families.Length = 0 Then anwendung.Fonts.AddMemoryFont(Global.SytaTia.My.Resources.DejaVuSans)
         Meldungen.Clear()
+        PROJEKTNEW = Nothing
         If MeldungenSchliessen Is Nothing Then
             MeldungenSchliessen = New Timer With {.Interval = 50}
             MeldungenSchliessen.Start()
@@ -47,6 +48,24 @@ Public Module Hauptfenster
         form.Show()
         Return form
     End Function
+
+    ''' <summary>Raises the Click handler of a toolbar icon or button by its name.</summary>
+    Public Sub Klicken(form As Form, handler As String)
+        form.GetType().GetMethod(handler, Alle).Invoke(form, {form, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Starts the calculation as the calculate icon does and lets the message boxes be closed
+    ''' until its thread has ended.
+    ''' </summary>
+    Public Sub Berechnen(form As ProjektMaske)
+        Klicken(form, "PictureIcon6_Click")
+        Do While Ausfuehrungsberechnung IsNot Nothing AndAlso Ausfuehrungsberechnung.IsAlive
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>Closes every open message box and keeps its text.</summary>
     Private Sub MeldungenSchliessen_Tick(sender As Object, e As EventArgs) Handles MeldungenSchliessen.Tick

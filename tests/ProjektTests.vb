@@ -1,11 +1,6 @@
-Imports System.Reflection
 Imports SytaTia
 
 Public Class ProjektTests
-
-    Private Shared Sub Klicken(form As ProjektMaske, name As String)
-        GetType(ProjektMaske).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {form, EventArgs.Empty})
-    End Sub
 
     <Fact>
     Public Sub NeuesProjektFuelltDieEingabe()
