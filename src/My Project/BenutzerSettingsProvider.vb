@@ -57,9 +57,11 @@ Namespace My
         End Function
 
         Public Overrides Sub SetPropertyValues(ByVal context As SettingsContext, ByVal values As SettingsPropertyValueCollection)
+            ' Only changed values are written, so an unchanged save leaves the file alone.
+            If Not values.Cast(Of SettingsPropertyValue).Any(Function(w) w.IsDirty) Then Return
             Dim cfg As Configuration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.PerUserRoamingAndLocal)
             Dim einstellungen As ClientSettingsSection = getAbschnitt(cfg, True)
-            For Each wert As SettingsPropertyValue In values
+            For Each wert As SettingsPropertyValue In values.Cast(Of SettingsPropertyValue).Where(Function(w) w.IsDirty)
                 Dim element As New SettingElement(wert.Name, SettingsSerializeAs.String)
                 element.Value.ValueXml = New XmlDocument().CreateElement("value")
                 element.Value.ValueXml.InnerText = wert.SerializedValue
