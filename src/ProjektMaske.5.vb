@@ -598,9 +598,21 @@ Partial Public Class ProjektMaske
     End Sub
 
 
+    ' Mono raises a page's Enter on every focus move inside it, which reloaded the page from
+    ' PROJEKTNEW before an edited cell was stored. An input page is therefore loaded only when it
+    ' is entered from outside; its Leave ends the visit.
+    Private betreteneSeiten As HashSet(Of Object)
+    Private Function erstesBetreten(ByVal seite As Object) As Boolean
+        If betreteneSeiten Is Nothing Then betreteneSeiten = New HashSet(Of Object)
+        Return betreteneSeiten.Add(seite)
+    End Function
+    Private Sub TabPageINPUT_leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT1.Leave, TabPageINPUT2.Leave, TabPageINPUT3.Leave, TabPageINPUT4.Leave, TabPageINPUT5.Leave, TabPageINPUT6.Leave, TabPageINPUT7.Leave, TabPageINPUT7_1.Leave, TabPageINPUT7_2.Leave, TabPageINPUT7_3.Leave, TabPageINPUT7_4.Leave
+        If betreteneSeiten IsNot Nothing Then betreteneSeiten.Remove(sender)
+    End Sub
+
     Private Sub TabPageINPUT1_enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPageINPUT1.Enter
         ' Without a project there is nothing to load, so the page loader is skipped.
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             Input.MaskeInputLadenTabPageINPUT1(Me)
         End If
     End Sub
@@ -615,7 +627,7 @@ Partial Public Class ProjektMaske
     End Sub
 
     Private Sub TabPageINPUT2_enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPageINPUT2.Enter
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             Input.MaskeInputLadenTabPageINPUT2(Me)
         End If
     End Sub
@@ -629,7 +641,7 @@ Partial Public Class ProjektMaske
     End Sub
 
     Private Sub TabPageINPUT3_enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPageINPUT3.Enter
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             Input.MaskeInputLadenTabPageINPUT3(Me)
         End If
     End Sub
@@ -643,7 +655,7 @@ Partial Public Class ProjektMaske
     End Sub
 
     Private Sub TabPageINPUT4_enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPageINPUT4.Enter
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             Input.MaskeInputLadenTabPageINPUT4(Me)
         End If
     End Sub

@@ -20,7 +20,7 @@ Partial Public Class ProjektMaske
     Private Sub TabPageINPUT5_enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT5.Enter
 
         'Anzeige der vorhandenen Werte in der Benutzeroberfläche
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             ' The form itself is passed so the loader can reach its controls. The loader is only
             ' reached when a project exists.
             MaskeInputLadenTabPageINPUT5(Me)
@@ -55,7 +55,7 @@ Partial Public Class ProjektMaske
     Private Sub TabPageINPUT6_enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT6.Enter
 
         'Anzeige der vorhandenen Werte in der Benutzeroberfläche
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             MaskeInputLadenTabPageINPUT6(Me)
         End If
     End Sub
@@ -84,7 +84,7 @@ Partial Public Class ProjektMaske
     Private Sub TabPageINPUT7_enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT7.Enter
 
         'Anzeige der vorhandenen Werte in der Benutzeroberfläche
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             MaskeInputLadenTabPageINPUT7(Me)
         End If
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class ProjektMaske
     Private Sub TabPageINPUT7_1_enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT7_1.Enter
 
         'Anzeige der vorhandenen Werte in der Benutzeroberfläche
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             MaskeInputLadenTabPageINPUT7_1(Me)
         End If
     End Sub
@@ -104,7 +104,7 @@ Partial Public Class ProjektMaske
     Private Sub TabPageINPUT7_2_enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT7_2.Enter
 
         'Anzeige der vorhandenen Werte in der Benutzeroberfläche
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             MaskeInputLadenTabPageINPUT7_2(Me)
         End If
     End Sub
@@ -112,7 +112,7 @@ Partial Public Class ProjektMaske
     Private Sub TabPageINPUT7_3_enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT7_3.Enter
 
         'Anzeige der vorhandenen Werte in der Benutzeroberfläche
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             MaskeInputLadenTabPageINPUT7_3(Me)
         End If
     End Sub
@@ -122,7 +122,7 @@ Partial Public Class ProjektMaske
     Private Sub TabPageINPUT7_4_enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageINPUT7_4.Enter
 
         'Anzeige der vorhandenen Werte in der Benutzeroberfläche
-        If Not PROJEKTNEW Is Nothing Then
+        If Not PROJEKTNEW Is Nothing AndAlso erstesBetreten(sender) Then
             MaskeInputLadenTabPageINPUT7_4(Me)
         End If
     End Sub
