@@ -723,6 +723,11 @@ Module Output
     ''' string adds nothing but still moves the caret to the end and scrolls.
     ''' </summary>
     Public Sub AnalyseBeschreibungAusfuehrung(ByVal Eingabeform As ProjektMaske, ByVal BeschreibungText As String)
+        ' The calculation thread writes here; scrolling the box off the form's thread hangs Mono.
+        If Eingabeform.InvokeRequired Then
+            Eingabeform.Invoke(New Action(Of ProjektMaske, String)(AddressOf AnalyseBeschreibungAusfuehrung), Eingabeform, BeschreibungText)
+            Return
+        End If
 
         If PROJEKTNEW IsNot Nothing Then
             PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Berechnungsbeschreibung = PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Berechnungsbeschreibung & BeschreibungText
