@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports SytaTia
 
 ''' <summary>
@@ -14,8 +13,6 @@ Imports SytaTia
 ''' </summary>
 Public Class AxialTests
     Implements IDisposable
-
-    Private Shared ReadOnly Alle As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
 
     ''' <summary>
     ''' Windows left open by earlier tests are closed before each test and its own after it:
@@ -42,60 +39,12 @@ Public Class AxialTests
 
 #Region "Eingabe wie am Bildschirm"
 
-    ''' <summary>
-    ''' Types a value into a grid cell and ends the edit, which runs the grid's CellEndEdit chain
-    ''' (check, store, refresh). The value is put into the cell rather than into the editing
-    ''' control: under Mono every focus move inside a tab page raises that page's Enter event,
-    ''' whose handler reloads the page's grids from the project, so a value typed into the editing
-    ''' control would be overwritten before CellEndEdit stores it.
-    ''' </summary>
-    Private Shared Sub Eintragen(grid As DataGridView, spalte As Integer, zeile As Integer, text As String)
-        grid.CurrentCell = grid.Item(spalte, zeile)
-        grid.Item(spalte, zeile).Value = text
-        GetType(DataGridView).GetMethod("OnCellEndEdit", Alle).Invoke(grid, {New DataGridViewCellEventArgs(spalte, zeile)})
-    End Sub
-
-    ''' <summary>Types into a text box and leaves it, which checks and stores the value.</summary>
-    Private Shared Sub Eintragen(feld As TextBox, text As String)
-        feld.Text = text
-        GetType(Control).GetMethod("OnLeave", Alle).Invoke(feld, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>
-    ''' Picks item <paramref name="index"/> in the method combo box of soil layer
-    ''' <paramref name="zeile"/> (DataGridView3, column 1): the cell goes into edit mode, the grid
-    ''' shows its combo box (EditingControlShowing), the item is chosen and committed
-    ''' (SelectionChangeCommitted), and the edit ends. Under Mono the first edit of a combo cell on
-    ''' a form ends at once (creating the combo box gives the form its BindingContext, and the
-    ''' grid rebinds and ends the edit), so the edit is started again until the combo box shows.
-    ''' </summary>
-    Private Shared Sub MethodeWaehlen(form As ProjektMaske, zeile As Integer, index As Integer)
-        Dim grid = form.DataGridView3
-        grid.Focus()
-        For versuch = 1 To 3
-            grid.CurrentCell = grid.Item(1, zeile)
-            grid.BeginEdit(True)
-            If TypeOf grid.EditingControl Is ComboBox Then Exit For
-        Next
-        Dim auswahl = Assert.IsAssignableFrom(Of ComboBox)(grid.EditingControl)
-        auswahl.SelectedIndex = index
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Alle).Invoke(auswahl, {EventArgs.Empty})
-        grid.EndEdit()
-    End Sub
-
     ''' <summary>The main window with a new project, as the new-project icon makes it.</summary>
     Private Shared Function NeuesProjekt() As ProjektMaske
         Dim form = ErstelleProjektMaske()
         Klicken(form, "PictureIcon1_Click")
         Return form
     End Function
-
-    ''' <summary>Brings a page of the main tab control to the front, as a click on its tab does.</summary>
-    Private Shared Sub Zeigen(form As ProjektMaske, seite As TabPage)
-        Assert.Contains(seite, form.TabControlProjekt.TabPages.Cast(Of TabPage))
-        form.TabControlProjekt.SelectedTab = seite
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>
     ''' Enters the pile and soil of the class summary: pile toe, diameter and wall thickness in the
@@ -109,7 +58,7 @@ Public Class AxialTests
         Eintragen(form.DataGridView1, 5, 0, "0.05")
         If elemente IsNot Nothing Then Eintragen(form.TextBoxALP3, elemente)
         Zeigen(form, form.TabPageINPUT2)
-        MethodeWaehlen(form, 0, 4)
+        MethodeWaehlen(form.DataGridView3, 0, 4)
         Eintragen(form.DataGridView3, 3, 0, "30")
         Eintragen(form.DataGridView3, 4, 0, "10")
     End Sub
@@ -121,15 +70,6 @@ Public Class AxialTests
         Loop
         Assert.Equal(zeilen, grid.Rows.Count)
     End Sub
-
-    ''' <summary>The rows of a result grid, without its new-row placeholder.</summary>
-    Private Shared Function Zeilen(grid As DataGridView) As Integer
-        Return grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
-    End Function
-
-    Private Shared Function Zahl(grid As DataGridView, spalte As Integer, zeile As Integer) As Double
-        Return CDbl(grid.Item(spalte, zeile).Value)
-    End Function
 
     Private Shared Sub Gleich(erwartet As Double, tatsaechlich As Double, Optional relativ As Double = 0.000000001)
         Assert.True(Math.Abs(erwartet - tatsaechlich) <= relativ * Math.Max(1.0, Math.Abs(erwartet)), "expected " & erwartet & ", got " & tatsaechlich)
@@ -484,7 +424,7 @@ Public Class AxialTests
         Dim axial = PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit
         Assert.True(Double.IsNaN(axial.bodenAxialeMethode(0)))
 
-        MethodeWaehlen(form, 0, 4)
+        MethodeWaehlen(form.DataGridView3, 0, 4)
 
         Assert.Equal(4.0, axial.bodenAxialeMethode(0))
         Assert.Equal({0.37, 81.0, 20.0, 5000.0}, {axial.bodenBeta(0), axial.bodenfriction_lim(0), axial.bodenNq(0), axial.bodenQb_lim(0)})
@@ -492,10 +432,10 @@ Public Class AxialTests
         Assert.Equal({0.37, 81.0, 20.0, 5000.0}, Enumerable.Range(6, 4).Select(Function(s) Zahl(form.DataGridView3, s, 0)))
 
         ' Another method replaces the first one.
-        MethodeWaehlen(form, 0, 5)
+        MethodeWaehlen(form.DataGridView3, 0, 5)
         Assert.Equal(5.0, axial.bodenAxialeMethode(0))
         Assert.Equal(0.46, axial.bodenBeta(0))
-        MethodeWaehlen(form, 0, 4)
+        MethodeWaehlen(form.DataGridView3, 0, 4)
         Assert.Equal(4.0, axial.bodenAxialeMethode(0))
 
         Eintragen(form.DataGridView3, 3, 0, "30")

@@ -67,6 +67,61 @@ Public Module Hauptfenster
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Puts a value into a grid cell and ends its edit, which runs the grid's CellEndEdit chain
+    ''' (check, store, refresh) as a typed value does.
+    ''' </summary>
+    Public Sub Eintragen(grid As DataGridView, spalte As Integer, zeile As Integer, text As String)
+        grid.CurrentCell = grid.Item(spalte, zeile)
+        grid.Item(spalte, zeile).Value = text
+        GetType(DataGridView).GetMethod("OnCellEndEdit", Alle).Invoke(grid, {New DataGridViewCellEventArgs(spalte, zeile)})
+    End Sub
+
+    ''' <summary>Types into a text box and leaves it, which checks and stores the value.</summary>
+    Public Sub Eintragen(feld As TextBox, text As String)
+        feld.Text = text
+        GetType(Control).GetMethod("OnLeave", Alle).Invoke(feld, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Picks item <paramref name="index"/> in the method combo box (column 1) of soil layer
+    ''' <paramref name="zeile"/>: the cell goes into edit mode, the grid shows its combo box
+    ''' (EditingControlShowing), the item is chosen and committed (SelectionChangeCommitted), and
+    ''' the edit ends. Under Mono the first BindingContext access, made by the combo cell inside
+    ''' BeginEdit, rebinds the grid and may end the first edit at once, so the context is made
+    ''' first and the edit is started again until the combo box shows.
+    ''' </summary>
+    Public Sub MethodeWaehlen(grid As DataGridView, zeile As Integer, index As Integer)
+        Dim bindung = grid.BindingContext
+        grid.Focus()
+        Application.DoEvents()
+        For versuch = 1 To 3
+            grid.CurrentCell = grid.Item(1, zeile)
+            grid.BeginEdit(True)
+            If TypeOf grid.EditingControl Is ComboBox Then Exit For
+        Next
+        Dim auswahl = Assert.IsAssignableFrom(Of ComboBox)(grid.EditingControl)
+        auswahl.SelectedIndex = index
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Alle).Invoke(auswahl, {EventArgs.Empty})
+        grid.EndEdit()
+    End Sub
+
+    ''' <summary>Brings a page of the main tab control to the front, as a click on its tab does.</summary>
+    Public Sub Zeigen(form As ProjektMaske, seite As TabPage)
+        Assert.Contains(seite, form.TabControlProjekt.TabPages.Cast(Of TabPage))
+        form.TabControlProjekt.SelectedTab = seite
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The rows of a result grid, without its new-row placeholder.</summary>
+    Public Function Zeilen(grid As DataGridView) As Integer
+        Return grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    Public Function Zahl(grid As DataGridView, spalte As Integer, zeile As Integer) As Double
+        Return CDbl(grid.Item(spalte, zeile).Value)
+    End Function
+
     ''' <summary>Closes every open message box and keeps its text.</summary>
     Private Sub MeldungenSchliessen_Tick(sender As Object, e As EventArgs) Handles MeldungenSchliessen.Tick
         For Each offen As Form In Application.OpenForms.Cast(Of Form).ToList()

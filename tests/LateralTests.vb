@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports SytaTia
 
 ''' <summary>
@@ -7,49 +6,6 @@ Imports SytaTia
 ''' φ' = 35°, k = 20000 kN/m³), its p-y method chosen in the lateral soil grid.
 ''' </summary>
 Public Class LateralTests
-
-    Private Shared ReadOnly Alle As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-
-    ''' <summary>
-    ''' An edit of a grid cell as it ends: the value stands in the cell and the grid raises
-    ''' CellEndEdit. (Under Mono, BeginEdit/EndEdit on these grids refocuses the input page, whose
-    ''' Enter handler reloads the grid from PROJEKTNEW before CellEndEdit stores the new value.)
-    ''' </summary>
-    Private Shared Sub Eintragen(grid As DataGridView, spalte As Integer, zeile As Integer, wert As String)
-        grid.CurrentCell = grid(spalte, zeile)
-        grid(spalte, zeile).Value = wert
-        GetType(DataGridView).GetMethod("OnCellEndEdit", Alle).Invoke(grid, {New DataGridViewCellEventArgs(spalte, zeile)})
-    End Sub
-
-    ''' <summary>Types into a text box and leaves it.</summary>
-    Private Shared Sub Tippen(feld As TextBox, wert As String)
-        feld.Text = wert
-        GetType(Control).GetMethod("OnLeave", Alle).Invoke(feld, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub Seite(form As ProjektMaske, seite As TabPage)
-        form.TabControlProjekt.SelectedTab = seite
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>
-    ''' Chooses entry <paramref name="index"/> of the method combo box in row <paramref name="zeile"/>
-    ''' of the lateral soil grid. The grid gets the focus first (its page's Enter handler reloads
-    ''' it), and its BindingContext is created first: under Mono the first BindingContext access,
-    ''' made by the combo cell inside BeginEdit, rebinds the grid and moves the current cell to (0,0).
-    ''' </summary>
-    Private Shared Sub MethodeWaehlen(form As ProjektMaske, zeile As Integer, index As Integer)
-        Dim grid = form.DataGridView4
-        Dim bindung = grid.BindingContext
-        grid.Focus()
-        Application.DoEvents()
-        grid.CurrentCell = grid(1, zeile)
-        grid.BeginEdit(True)
-        Dim auswahl = CType(grid.EditingControl, ComboBox)
-        auswahl.SelectedIndex = index
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Alle).Invoke(auswahl, {EventArgs.Empty})
-        grid.EndEdit()
-    End Sub
 
     ''' <summary>
     ''' New project, the check boxes set by <paramref name="wahl"/>, the pile and the soil layer;
@@ -60,12 +16,12 @@ Public Class LateralTests
         Dim form = ErstelleProjektMaske()
         Klicken(form, "PictureIcon1_Click")
         wahl(form)
-        Tippen(form.TextBoxALP3, "10")
+        Eintragen(form.TextBoxALP3, "10")
         Eintragen(form.DataGridView1, 3, 0, "10")
         Eintragen(form.DataGridView1, 4, 0, "1")
         Eintragen(form.DataGridView1, 5, 0, "0.05")
-        Seite(form, form.TabPageINPUT3)
-        If methode.HasValue Then MethodeWaehlen(form, 0, methode.Value)
+        Zeigen(form, form.TabPageINPUT3)
+        If methode.HasValue Then MethodeWaehlen(form.DataGridView4, 0, methode.Value)
         Eintragen(form.DataGridView4, 3, 0, bodenUnterkante)
         Eintragen(form.DataGridView4, 4, 0, "10")
         Eintragen(form.DataGridView4, 5, 0, "35")
@@ -75,7 +31,7 @@ Public Class LateralTests
 
     ''' <summary>Horizontal head load H and moment M on the load page.</summary>
     Private Shared Sub Kopflast(form As ProjektMaske, h As String, m As String)
-        Seite(form, form.TabPageINPUT4)
+        Zeigen(form, form.TabPageINPUT4)
         Eintragen(form.DataGridView6, 1, 0, h)
         Eintragen(form.DataGridView6, 2, 0, m)
     End Sub
@@ -86,15 +42,6 @@ Public Class LateralTests
         Assert.DoesNotContain("The current calculation is not successfully completed!", Meldungen)
         Assert.Empty(Meldungen)
     End Sub
-
-    Private Shared Function Zahl(grid As DataGridView, spalte As Integer, zeile As Integer) As Double
-        Return CDbl(grid(spalte, zeile).Value)
-    End Function
-
-    ''' <summary>Rows holding results (the grids keep an empty new-row placeholder at the end).</summary>
-    Private Shared Function Zeilen(grid As DataGridView) As Integer
-        Return grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
-    End Function
 
     <Fact>
     Public Sub BodenmethodeAusDemGitterTraegtDieLastgesteuerteBerechnung()
@@ -107,7 +54,7 @@ Public Class LateralTests
 
         Kopflast(form, "500", "0")
         Rechnen(form)
-        Seite(form, form.TabPageLATOUTPUT1)
+        Zeigen(form, form.TabPageLATOUTPUT1)
 
         ' Linear elastic bedding p = k·z·y: at z = 3 m the soil pressure over the deflection is
         ' 20000 · 3 = 60000 kN/m².
@@ -120,7 +67,7 @@ Public Class LateralTests
         Dim form = Projekt(Sub(f) f.CheckBoxLP1.Checked = True)
         Kopflast(form, "500", "0")
         Rechnen(form)
-        Seite(form, form.TabPageLATOUTPUT1)
+        Zeigen(form, form.TabPageLATOUTPUT1)
 
         Dim rechnung = PROJEKTNEW.Berechnung.VerformungsBerechnung
         Assert.True(PROJEKTNEW.Berechnung.VerschiebungExecute)
@@ -146,11 +93,11 @@ Public Class LateralTests
     <Fact>
     Public Sub VerschiebungsgesteuerteBerechnungHaeltDieKopfverschiebung()
         Dim form = Projekt(Sub(f) f.CheckBoxLP2.Checked = True)
-        Seite(form, form.TabPageINPUT6)
+        Zeigen(form, form.TabPageINPUT6)
         Eintragen(form.DataGridView10, 1, 0, "0.01")
         Eintragen(form.DataGridView10, 2, 0, "0")
         Rechnen(form)
-        Seite(form, form.TabPageLATOUTPUT1)
+        Zeigen(form, form.TabPageLATOUTPUT1)
 
         Dim rechnung = PROJEKTNEW.Berechnung.LateraleLastMomentBerechnung
         Assert.True(PROJEKTNEW.Berechnung.LateralLastExecute)
@@ -170,7 +117,7 @@ Public Class LateralTests
     Public Sub PYKurvenStehenJeTiefeInDerTabelle()
         Dim form = Projekt(Sub(f) f.CheckBoxLP3.Checked = True)
         Rechnen(form)
-        Seite(form, form.TabPageLATOUTPUT2)
+        Zeigen(form, form.TabPageLATOUTPUT2)
 
         Dim rechnung = PROJEKTNEW.Berechnung.PY_KurvenBerechnung
         Dim kurven = rechnung.PYKurven(0)
@@ -194,13 +141,13 @@ Public Class LateralTests
     <Fact>
     Public Sub GrenzzustandGEO2SchreibtSeineZeile()
         Dim form = Projekt(Sub(f) f.CheckBoxLP4.Checked = True)
-        Seite(form, form.TabPageINPUT5)
+        Zeigen(form, form.TabPageINPUT5)
         Eintragen(form.DataGridView8, 1, 0, "300")
         Eintragen(form.DataGridView8, 2, 0, "0")
         Eintragen(form.DataGridView8, 3, 0, "100")
         Eintragen(form.DataGridView8, 4, 0, "0")
         Rechnen(form)
-        Seite(form, form.TabPageLATOUTPUT3)
+        Zeigen(form, form.TabPageLATOUTPUT3)
 
         Dim rechnung = PROJEKTNEW.Berechnung.LateralGrenzzustandBerechnung
         Dim zeile = form.DataGridViewErgebnisLVG1
@@ -229,7 +176,7 @@ Public Class LateralTests
                            End Sub)
         Kopflast(form, "500", "0")
         Rechnen(form)
-        Seite(form, form.TabPageLATOUTPUT4)
+        Zeigen(form, form.TabPageLATOUTPUT4)
 
         Dim rechnung = PROJEKTNEW.Berechnung.PfahlkopfverdrehungBerechnung
         Dim verschiebung = form.DataGridViewErgebnisLVE1
@@ -254,11 +201,11 @@ Public Class LateralTests
     <Fact>
     Public Sub GrenzlastSteigertDieKopflastBisZumVersagen()
         Dim form = Projekt(Sub(f) f.CheckBoxLP6.Checked = True)
-        Tippen(form.TextBoxLG21, "0")
-        Tippen(form.TextBoxLG22, "500")
-        Tippen(form.TextBoxLG23, "2")
+        Eintragen(form.TextBoxLG21, "0")
+        Eintragen(form.TextBoxLG22, "500")
+        Eintragen(form.TextBoxLG23, "2")
         Rechnen(form)
-        Seite(form, form.TabPageLATOUTPUT5)
+        Zeigen(form, form.TabPageLATOUTPUT5)
 
         Dim rechnung = PROJEKTNEW.Berechnung.LateralGrenzlastBerechnung
         Dim last = form.DataGridViewErgebnisLVLG1
@@ -286,12 +233,12 @@ Public Class LateralTests
                                f.CheckBoxLP7.Checked = True
                                f.CheckBoxLP8.Checked = True
                            End Sub)
-        Tippen(form.TextBoxLG22, "500")
-        Tippen(form.TextBoxLSF43, "500")
+        Eintragen(form.TextBoxLG22, "500")
+        Eintragen(form.TextBoxLSF43, "500")
         Rechnen(form)
 
         ' Single pile: K22 = ΔH / Δy between the two states of each load step.
-        Seite(form, form.TabPageLATOUTPUT6)
+        Zeigen(form, form.TabPageLATOUTPUT6)
         Dim einzel = form.DataGridViewErgebnisLVSMS1
         Assert.True(PROJEKTNEW.Berechnung.LateralSteifigkeitsmatrixSingleExecute)
         Assert.True(Zeilen(einzel) >= 1)
@@ -301,7 +248,7 @@ Public Class LateralTests
         Assert.True(Zahl(einzel, 5, 0) > 0)
 
         ' Field K22: row H = 500, column M = 0 is the single pile's K22 at H = 500.
-        Seite(form, form.TabPageLATOUTPUT7)
+        Zeigen(form, form.TabPageLATOUTPUT7)
         Dim feld = form.DataGridViewErgebnisLVSMF1
         Assert.True(PROJEKTNEW.Berechnung.LateralSteifigkeitsmatrixFeldExecute)
         Assert.Equal(0.0, Zahl(feld, 1, 0))
@@ -316,11 +263,11 @@ Public Class LateralTests
                                f.CheckBoxLP1.Checked = True
                                f.CheckBoxALP1.Checked = True
                            End Sub)
-        Tippen(form.TextBoxLK31, "2")
+        Eintragen(form.TextBoxLK31, "2")
         Assert.Equal(2.0, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenGlobalKolk)
         Kopflast(form, "500", "0")
         Rechnen(form)
-        Seite(form, form.TabPageOUTPUT1)
+        Zeigen(form, form.TabPageOUTPUT1)
 
         Dim spannung = form.DataGridViewErgebnisALV1
         Assert.Equal(11, Zeilen(spannung))
@@ -342,7 +289,7 @@ Public Class LateralTests
 
         Assert.Equal({"Select a method of lateral displacement!"}, Meldungen)
         Assert.False(PROJEKTNEW.Berechnung.VerschiebungExecute)
-        Seite(form, form.TabPageLATOUTPUT1)
+        Zeigen(form, form.TabPageLATOUTPUT1)
         Assert.Equal(0, Zeilen(form.DataGridViewErgebnisLV1))
     End Sub
 
