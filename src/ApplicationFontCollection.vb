@@ -11,19 +11,21 @@ Public Class ApplicationFontCollection
 
     Private m_PrivateFonts As PrivateFontCollection
     Private m_GdiFonts As List(Of IntPtr)
+    Private m_InstalledFamilies As FontFamily()
 
 #Region "Konstruktor"
     Public Sub New()
         m_PrivateFonts = New PrivateFontCollection
         m_GdiFonts = New List(Of IntPtr)
+        m_InstalledFamilies = New FontFamily() {}
     End Sub
 #End Region
 
     Public ReadOnly Property Families() As FontFamily()
         Get
             ' libgdiplus cannot measure a family of a PrivateFontCollection, so off Windows the
-            ' installed family of the same name is handed out.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Return Array.ConvertAll(m_PrivateFonts.Families, Function(f) New FontFamily(f.Name))
+            ' installed families of the same names, made when a font is added, are handed out.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Return m_InstalledFamilies
             Return m_PrivateFonts.Families
         End Get
     End Property
@@ -40,6 +42,7 @@ Public Class ApplicationFontCollection
         Dim fontPtr As IntPtr = Marshal.AllocCoTaskMem(font.Length)
         Marshal.Copy(font, 0, fontPtr, font.Length)
         m_PrivateFonts.AddMemoryFont(fontPtr, font.Length)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then m_InstalledFamilies = Array.ConvertAll(m_PrivateFonts.Families, Function(f) New FontFamily(f.Name))
         Marshal.FreeCoTaskMem(fontPtr)
         ' A zero handle means GDI did not register the font, so nothing is stored for removal.
         Dim fontHandle As IntPtr = NativeMethods.AddFontMemResourceEx(font, font.Length, IntPtr.Zero, fontCount)
