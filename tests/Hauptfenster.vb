@@ -56,15 +56,35 @@ Public Module Hauptfenster
 
     ''' <summary>
     ''' Starts the calculation as the calculate icon does and lets the message boxes be closed
-    ''' until its thread has ended.
+    ''' until its thread has ended. The main window is hidden meanwhile: the calculation thread
+    ''' writes TextBoxALP6 while the test thread would paint it, and under Mono that race now and
+    ''' then throws, on the calculation thread (the calculation then ends "not successfully
+    ''' completed") or in painting on the test thread (without a ThreadException handler Mono
+    ''' answers with Application.Exit, which disposes every open form). Garbage fonts are finalized
+    ''' first, so that the finalizer thread does not free fonts while the calculation thread lays
+    ''' out text (libgdiplus is not safe for that). An exception from painting is still tolerated,
+    ''' any other one fails the test.
     ''' </summary>
     Public Sub Berechnen(form As ProjektMaske)
-        Klicken(form, "PictureIcon6_Click")
-        Do While Ausfuehrungsberechnung IsNot Nothing AndAlso Ausfuehrungsberechnung.IsAlive
+        Dim fehler As New List(Of Exception)
+        Dim behandeln As Threading.ThreadExceptionEventHandler = Sub(sender, e) fehler.Add(e.Exception)
+        AddHandler Application.ThreadException, behandeln
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        form.Hide()
+        Try
+            Klicken(form, "PictureIcon6_Click")
+            Do While Ausfuehrungsberechnung IsNot Nothing AndAlso Ausfuehrungsberechnung.IsAlive
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
             Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Application.DoEvents()
+        Finally
+            RemoveHandler Application.ThreadException, behandeln
+            form.Show()
+        End Try
+        Assert.All(fehler, Sub(f) Assert.Contains("WmPaint", f.StackTrace))
+        Assert.False(form.IsDisposed)
     End Sub
 
     ''' <summary>

@@ -32,18 +32,6 @@ Public Class ProjektdateiTests
 #Region "Hilfen"
 
     ''' <summary>
-    ''' Writes a cell of an input grid and raises the grid's CellEndEdit handler, as the grid does
-    ''' when an edit ends. Under Mono, BeginEdit/EditingControl.Text/EndEdit does not commit the text
-    ''' (CellEndEdit is raised for column 0 and the typed value is lost), so the value is written to
-    ''' the cell directly.
-    ''' </summary>
-    Private Shared Sub Eingeben(form As ProjektMaske, grid As DataGridView, handler As String, spalte As Integer, zeile As Integer, wert As String)
-        grid.CurrentCell = grid(spalte, zeile)
-        grid(spalte, zeile).Value = wert
-        GetType(ProjektMaske).GetMethod(handler, Alle).Invoke(form, {grid, New DataGridViewCellEventArgs(spalte, zeile)})
-    End Sub
-
-    ''' <summary>
     ''' Chooses a lateral soil method in row zeile of DataGridView4. Under Mono the grid gives no
     ''' editing control for the combo box column after BeginEdit, so a combo box with the column's
     ''' items and the chosen index is handed to the form's SelectionChangeCommitted handler, the one
@@ -79,21 +67,21 @@ Public Class ProjektdateiTests
         Dim form = ErstelleProjektMaske()
         Klicken(form, "PictureIcon1_Click")
         form.CheckBoxLP1.Checked = True
-        Eingeben(form, form.DataGridView1, "DataGridView1_CellEndEdit", 3, 0, "10")
-        Eingeben(form, form.DataGridView1, "DataGridView1_CellEndEdit", 4, 0, "1")
-        Eingeben(form, form.DataGridView1, "DataGridView1_CellEndEdit", 5, 0, "0.02")
+        Eintragen(form.DataGridView1, 3, 0, "10")
+        Eintragen(form.DataGridView1, 4, 0, "1")
+        Eintragen(form.DataGridView1, 5, 0, "0.02")
 
         SeiteWaehlen(form, form.TabPageINPUT3)
         LateraleMethodeWaehlen(form, 0, 0)
-        Eingeben(form, form.DataGridView4, "dataGridView4_CellEndEdit", 3, 0, "20")
-        Eingeben(form, form.DataGridView4, "dataGridView4_CellEndEdit", 6, 0, "10000")
+        Eintragen(form.DataGridView4, 3, 0, "20")
+        Eintragen(form.DataGridView4, 6, 0, "10000")
 
         SeiteWaehlen(form, form.TabPageINPUT4)
         Klicken(form, "PictureIcon8_Click")
-        Eingeben(form, form.DataGridView6, "dataGridView6_CellEndEdit", 1, 0, "100")
-        Eingeben(form, form.DataGridView6, "dataGridView6_CellEndEdit", 2, 0, "0")
-        Eingeben(form, form.DataGridView6, "dataGridView6_CellEndEdit", 1, 1, "200")
-        Eingeben(form, form.DataGridView6, "dataGridView6_CellEndEdit", 2, 1, "0")
+        Eintragen(form.DataGridView6, 1, 0, "100")
+        Eintragen(form.DataGridView6, 2, 0, "0")
+        Eintragen(form.DataGridView6, 1, 1, "200")
+        Eintragen(form.DataGridView6, 2, 1, "0")
 
         SeiteWaehlen(form, form.TabPageINPUT1)
         form.TextBoxP1.Text = name
@@ -131,34 +119,6 @@ Public Class ProjektdateiTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Berechnen (calculate icon, messages pumped until the calculation thread ends) with the main
-    ''' window hidden. The calculation thread writes TextBoxALP6 while the test thread paints it;
-    ''' under Mono this race now and then throws, either on the calculation thread (in
-    ''' Hwnd.AddInvalidArea, so the calculation ends "not successfully completed") or on the test
-    ''' thread (in TextBoxBase.Draw, and without a ThreadException handler Mono answers with
-    ''' Application.Exit, which disposes every open form). A hidden window is not painted. Garbage
-    ''' fonts are finalized before the start, so that the finalizer thread does not free fonts
-    ''' while the calculation thread lays out text (libgdiplus is not safe for that). An exception
-    ''' from painting is still tolerated, any other one fails the test.
-    ''' </summary>
-    Private Shared Sub Rechnen(form As ProjektMaske)
-        Dim fehler As New List(Of Exception)
-        Dim behandeln As Threading.ThreadExceptionEventHandler = Sub(sender, e) fehler.Add(e.Exception)
-        AddHandler Application.ThreadException, behandeln
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-        form.Hide()
-        Try
-            Berechnen(form)
-        Finally
-            RemoveHandler Application.ThreadException, behandeln
-            form.Show()
-        End Try
-        Assert.All(fehler, Sub(f) Assert.Contains("WmPaint", f.StackTrace))
-        Assert.False(form.IsDisposed)
-    End Sub
-
     ''' <summary>Lateral head deflection of load case fall, as computed.</summary>
     Private Shared Function Kopfverschiebung(fall As Integer) As Double
         Return PROJEKTNEW.Berechnung.VerformungsBerechnung.y(fall).getElement(0)
@@ -176,7 +136,7 @@ Public Class ProjektdateiTests
     Public Sub SpeichernUnterSpeichernUndLadenGebenEingabeUndErgebnisZurueck()
         Dim datei = IO.Path.Combine(Ordner, "Pfahl.DorvoTra")
         Dim form = LateralesProjekt("Erster Name")
-        Rechnen(form)
+        Berechnen(form)
         KeinAbbruch()
         Dim verschiebung1 = Kopfverschiebung(1)
         Assert.True(verschiebung1 > 0)
@@ -230,7 +190,7 @@ Public Class ProjektdateiTests
     Public Sub ProjektdateiVonDerKommandozeileWirdInDieMaskeGeladen()
         Dim datei = IO.Path.Combine(Ordner, "Kommandozeile.DorvoTra")
         Dim form = LateralesProjekt("Kommandozeile")
-        Rechnen(form)
+        Berechnen(form)
         KeinAbbruch()
         MitDateiDialog(datei, Sub() Klicken(form, "PictureIcon4_Click"))
         Dim verschiebung0 = Kopfverschiebung(0)
@@ -352,7 +312,7 @@ Public Class ProjektdateiTests
         Assert.Equal("Projekt", form.TabPageINPUT1.Text)
         Assert.Equal("Neu", form.NeueMenuItem.Text)
         Assert.Equal("Projektname:", form.LabelP1.Text)
-        Eingeben(form, form.DataGridView1, "DataGridView1_CellEndEdit", 4, 0, "dick")
+        Eintragen(form.DataGridView1, 4, 0, "dick")
         Assert.Equal({"Überprüfen Sie den Durchmesser!"}, Meldungen)
 
         Klicken(form, "EnglischMenuItem_Click")
@@ -360,7 +320,7 @@ Public Class ProjektdateiTests
         Assert.False(form.DeutschMenuItem.Checked)
         Assert.Equal("Project", form.TabPageINPUT1.Text)
         Assert.Equal("New", form.NeueMenuItem.Text)
-        Eingeben(form, form.DataGridView1, "DataGridView1_CellEndEdit", 4, 0, "dick")
+        Eintragen(form.DataGridView1, 4, 0, "dick")
         Assert.Equal({"Überprüfen Sie den Durchmesser!", "Check the diameter!"}, Meldungen)
     End Sub
 
@@ -373,10 +333,10 @@ Public Class ProjektdateiTests
         Dim form = ErstelleProjektMaske()
         Klicken(form, "PictureIcon1_Click")
         Dim sektion = PROJEKTNEW.Eingabedaten.Pfahleigenschaften.Pfahlsektion
-        Eingeben(form, form.DataGridView1, "DataGridView1_CellEndEdit", 3, 0, "10")
+        Eintragen(form.DataGridView1, 3, 0, "10")
 
         Klicken(form, "PictureIcon8_Click")     ' append
-        Eingeben(form, form.DataGridView1, "DataGridView1_CellEndEdit", 3, 1, "20")
+        Eintragen(form.DataGridView1, 3, 1, "20")
         Assert.Equal({10.0, 20.0}, sektion.pfahlUT)
         Assert.Equal({0.0, 10.0}, sektion.pfahlOT)
 
@@ -407,10 +367,10 @@ Public Class ProjektdateiTests
         form.CheckBoxLP1.Checked = True
         SeiteWaehlen(form, form.TabPageINPUT3)
         Dim boden = PROJEKTNEW.Eingabedaten.Bodenschicht
-        Eingeben(form, form.DataGridView4, "dataGridView4_CellEndEdit", 3, 0, "5")
+        Eintragen(form.DataGridView4, 3, 0, "5")
 
         Klicken(form, "PictureIcon8_Click")
-        Eingeben(form, form.DataGridView4, "dataGridView4_CellEndEdit", 3, 1, "12")
+        Eintragen(form.DataGridView4, 3, 1, "12")
         Assert.Equal(2, form.DataGridView4.Rows.Count)
         Assert.Equal({5.0, 12.0}, boden.bodenUT)
         Assert.Equal({0.0, 5.0}, boden.bodenOT)
@@ -431,7 +391,7 @@ Public Class ProjektdateiTests
     Public Sub VorherigeUndNaechsteGrafikBlaetternDurchDieLastfaelle()
         Dim form = LateralesProjekt("Blättern")
         Assert.Equal(2, PROJEKTNEW.Eingabedaten.FaelleBelastung.AxialStatischLast.Vload.Count)
-        Rechnen(form)
+        Berechnen(form)
         KeinAbbruch()
         Assert.Equal(1, PROJEKTNEW.Eingabedaten.anzahlLoadNachBerechnung)
         SeiteWaehlen(form, form.TabPageLATOUTPUT1)
