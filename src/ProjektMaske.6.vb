@@ -349,15 +349,10 @@ Partial Public Class ProjektMaske
         End If
     End Sub
 
-    ''' <summary>
-    ''' The method name ends in 1_8 and it calls the 1_8 loader, but it is attached to
-    ''' TabPageLATOUTPUT1_10.Enter. The Handles clause, not the name, decides which page triggers
-    ''' it, so renaming pages must keep the two in step.
-    ''' </summary>
-    Private Sub TabPageLATOUTPUT1_8_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageLATOUTPUT1_10.Enter
+    Private Sub TabPageLATOUTPUT1_10_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageLATOUTPUT1_10.Enter
         'Anzeige der vorhandenen Vorzeichen_Ergebnisse in der Benutzeroberfläche
         If Not PROJEKTNEW Is Nothing Then
-            MaskeOutputLadenTabPageLATOUTPUT1_8(Me)
+            MaskeOutputLadenTabPageLATOUTPUT1_10(Me)
         End If
     End Sub
 

@@ -10,10 +10,11 @@ Public Class LateralTests
     ''' <summary>
     ''' New project, the check boxes set by <paramref name="wahl"/>, the pile and the soil layer;
     ''' the lateral soil page stays selected. <paramref name="methode"/> is the combo entry (2 = sand
-    ''' after Reese et al. 1974, Nothing = no method chosen).
+    ''' after Reese et al. 1974, Nothing = no method chosen). Without <paramref name="form"/> a new
+    ''' main window is made.
     ''' </summary>
-    Private Shared Function Projekt(wahl As Action(Of ProjektMaske), Optional methode As Integer? = 2, Optional bodenUnterkante As String = "20") As ProjektMaske
-        Dim form = ErstelleProjektMaske()
+    Private Shared Function Projekt(wahl As Action(Of ProjektMaske), Optional methode As Integer? = 2, Optional bodenUnterkante As String = "20", Optional form As ProjektMaske = Nothing) As ProjektMaske
+        If form Is Nothing Then form = ErstelleProjektMaske()
         Klicken(form, "PictureIcon1_Click")
         wahl(form)
         Eintragen(form.TextBoxALP3, "10")
@@ -291,6 +292,32 @@ Public Class LateralTests
         Assert.False(PROJEKTNEW.Berechnung.VerschiebungExecute)
         Zeigen(form, form.TabPageLATOUTPUT1)
         Assert.Equal(0, Zeilen(form.DataGridViewErgebnisLV1))
+    End Sub
+
+    ''' <summary>
+    ''' A click on the overview sub tab loads its own table: after File > New and a refused
+    ''' calculation it shows no rows of the earlier project.
+    ''' </summary>
+    <Fact>
+    Public Sub UebersichtZeigtKeineZeilenDesFrueherenProjekts()
+        Dim form = Projekt(Sub(f) f.CheckBoxLP1.Checked = True)
+        Kopflast(form, "400", "0")
+        Rechnen(form)
+        Zeigen(form, form.TabPageLATOUTPUT1)
+        Assert.Same(form.TabPageLATOUTPUT1_1, form.TabControlLateraleVerformung.SelectedTab)
+        Assert.Equal(11, Zeilen(form.DataGridViewErgebnisLV1))
+
+        ' File > New, not saved: the question answered No makes the same calls as the first New.
+        PROJEKTNEW = Nothing
+        Projekt(Sub(f) f.CheckBoxLP1.Checked = True, methode:=Nothing, form:=form)
+        Kopflast(form, "400", "0")
+        Berechnen(form)
+        Assert.Contains("Select a method of lateral displacement!", Meldungen)
+        Zeigen(form, form.TabPageLATOUTPUT1)
+        form.TabControlLateraleVerformung.SelectedTab = form.TabPageLATOUTPUT1_10
+        Application.DoEvents()
+
+        Assert.Equal(0, Zeilen(form.DataGridViewErgebnisLV10))
     End Sub
 
     <Fact>
