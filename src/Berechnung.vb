@@ -144,7 +144,13 @@ Public Class Berechnung
         Dim Verformung As Verformung = PROJEKTNEW.Eingabedaten.Bodenschicht.Verformung
         Dim AxialZyklischMethod As Boolean = PROJEKTNEW.Eingabedaten.AxialZyklischLast.AxialZyklischMethod
         Dim Bodenschicht As Bodenschicht = PROJEKTNEW.Eingabedaten.Bodenschicht
-        EingabeForm.TextBoxALP6.Text = ""
+        ' Cleared on the form's thread: clearing a scrolled box from the calculation thread hangs
+        ' Mono's X11 driver while the window is shown.
+        If EingabeForm.InvokeRequired Then
+            EingabeForm.Invoke(New MethodInvoker(Sub() EingabeForm.TextBoxALP6.Text = ""))
+        Else
+            EingabeForm.TextBoxALP6.Text = ""
+        End If
         PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Berechnungsbeschreibung = ""
         PROJEKTNEW.Eingabedaten.Pfahleigenschaften.OrdnungPfahlMaterialCell()
 

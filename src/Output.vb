@@ -690,6 +690,12 @@ Module Output
     ''' PROJEKTNEW exists.
     ''' </summary>
     Public Sub AnalyseBeschreibung(ByVal Eingabeform As ProjektMaske, ByVal BeschreibungText As String, ByVal MsgBoxStyle As Microsoft.VisualBasic.MsgBoxStyle)
+        ' As in AnalyseBeschreibungAusfuehrung: a calculation thread, cancelled or ending, writes
+        ' the box on the form's thread, which paints and edits it meanwhile.
+        If Eingabeform.InvokeRequired Then
+            Eingabeform.Invoke(New Action(Of ProjektMaske, String, Microsoft.VisualBasic.MsgBoxStyle)(AddressOf AnalyseBeschreibung), Eingabeform, BeschreibungText, MsgBoxStyle)
+            Return
+        End If
 
         If PROJEKTNEW IsNot Nothing Then
             ' The log line is the text, " = ", the current time and CRLF. Converting the Date with

@@ -75,19 +75,6 @@ Public Class AxialTests
         Assert.True(Math.Abs(erwartet - tatsaechlich) <= relativ * Math.Max(1.0, Math.Abs(erwartet)), "expected " & erwartet & ", got " & tatsaechlich)
     End Sub
 
-    ''' <summary>Lets the message boxes of a background thread be closed until it has ended.</summary>
-    Private Shared Sub Abwarten(faden As Threading.Thread, sekunden As Integer)
-        Dim ende = DateTime.Now.AddSeconds(sekunden)
-        Do While faden.IsAlive AndAlso DateTime.Now < ende
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        For i = 1 To 10
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
-        Assert.False(faden.IsAlive, "the calculation did not end within " & sekunden & " s")
-    End Sub
 
 #End Region
 

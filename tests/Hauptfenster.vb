@@ -18,9 +18,10 @@ Public Module Hauptfenster
     Private WithEvents MeldungenSchliessen As Timer
 
     ''' <summary>
-    ''' The form object with its base Form constructor, InitializeComponent and the lines that
-    ''' follow it in the licensed branch. It becomes My.Forms.ProjektMaske of this thread, the
-    ''' instance that the non-form code reaches.
+    ''' The form object with its base Form constructor, the handlers that the compiler joins in
+    ''' ProjektMaske.New for the form's own events, InitializeComponent and the lines that follow
+    ''' it in the licensed branch. It becomes My.Forms.ProjektMaske of this thread, the instance
+    ''' that the non-form code reaches.
     ''' </summary>
     Public Function ErstelleProjektMaske() As ProjektMaske
         Dim anwendung = Global.SytaTia.My.MyProject.Application
@@ -34,6 +35,10 @@ Public Module Hauptfenster
 
         Dim form As ProjektMaske = FormatterServices.GetUninitializedObject(GetType(ProjektMaske))
         GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(form, Nothing)
+        For Each paar In {({"Load", "Form1_Load"}), ({"Resize", "EingabeForm_Resize"}), ({"Closing", "Form_Closing"}), ({"ThreadComplete", "AusfuehrungEventHandler"})}
+            Dim ereignis = GetType(ProjektMaske).GetEvent(paar(0), Alle)
+            ereignis.GetAddMethod(True).Invoke(form, {[Delegate].CreateDelegate(ereignis.EventHandlerType, form, GetType(ProjektMaske).GetMethod(paar(1), Alle))})
+        Next
         form.SaveFileDialog = New SaveFileDialog
         form.OpenFileDialog = New OpenFileDialog
         Control.CheckForIllegalCrossThreadCalls = False
@@ -63,7 +68,8 @@ Public Module Hauptfenster
     ''' answers with Application.Exit, which disposes every open form). Garbage fonts are finalized
     ''' first, so that the finalizer thread does not free fonts while the calculation thread lays
     ''' out text (libgdiplus is not safe for that). An exception from painting is still tolerated,
-    ''' any other one fails the test.
+    ''' any other one fails the test. The calculation ends as in the program (ThreadComplete): its
+    ''' closing message, which is taken off the list, and the calculate icon enabled again.
     ''' </summary>
     Public Sub Berechnen(form As ProjektMaske)
         Dim fehler As New List(Of Exception)
@@ -85,6 +91,23 @@ Public Module Hauptfenster
         End Try
         Assert.All(fehler, Sub(f) Assert.Contains("WmPaint", f.StackTrace))
         Assert.False(form.IsDisposed)
+        Assert.Contains(Meldungen.LastOrDefault(), {"See information box!", "Siehe Informationsfeld!"})
+        Meldungen.RemoveAt(Meldungen.Count - 1)
+        Assert.True(form.PictureIcon6.Enabled)
+    End Sub
+
+    ''' <summary>Lets the message boxes of a background thread be closed until it has ended.</summary>
+    Public Sub Abwarten(faden As Threading.Thread, sekunden As Integer)
+        Dim ende = DateTime.Now.AddSeconds(sekunden)
+        Do While faden.IsAlive AndAlso DateTime.Now < ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        For i = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Assert.False(faden.IsAlive, "the calculation did not end within " & sekunden & " s")
     End Sub
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports SytaTia
+﻿Imports SytaTia
 
 ''' <summary>
 ''' The lateral jobs of the calculate icon, entered through the form: a steel tube pile of 10 m
@@ -226,6 +226,47 @@ Public Class LateralTests
         Application.DoEvents()
         Assert.Equal(n, Zeilen(form.DataGridViewErgebnisLVLG2))
         Assert.Equal(2 * 500.0 * (n - 1), Zahl(form.DataGridViewErgebnisLVLG2, 1, n - 1))
+    End Sub
+
+    ''' <summary>
+    ''' The cancel icon stops a running calculation with the window shown: in linear elastic soil
+    ''' no load step fails, so the limit load stepping runs until it is cancelled. The program goes
+    ''' on, reports each calculation as not completed, and then calculates in sand.
+    ''' </summary>
+    <Fact>
+    Public Sub AbbrechenBeendetDieLaufendeBerechnung()
+        Dim form = Projekt(Sub(f) f.CheckBoxLP6.Checked = True, methode:=0)
+        Eintragen(form.TextBoxLG22, "500")
+        Const Abbruch As String = "The current calculation is not successfully completed!"
+        For versuch = 1 To 3
+            Meldungen.Clear()
+            Klicken(form, "PictureIcon6_Click")
+            Dim faden = Ausfuehrungsberechnung
+            Dim bis = DateTime.Now.AddSeconds(1)
+            Do While DateTime.Now < bis
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+            Assert.True(faden.IsAlive)
+            Klicken(form, "PictureIcon7_Click")
+            Abwarten(faden, 30)
+
+            Assert.False(form.IsDisposed)
+            Assert.Equal({Abbruch}, Meldungen)
+            Assert.Contains(Abbruch & " = ", form.TextBoxALP6.Text)
+            Assert.True(form.PictureIcon6.Enabled)
+        Next
+
+        Meldungen.Clear()
+        Zeigen(form, form.TabPageINPUT3)
+        MethodeWaehlen(form.DataGridView4, 0, 2)
+        Eintragen(form.DataGridView4, 4, 0, "10")
+        Eintragen(form.DataGridView4, 5, 0, "35")
+        Eintragen(form.DataGridView4, 6, 0, "20000")
+        Rechnen(form)
+        Zeigen(form, form.TabPageLATOUTPUT5)
+        Assert.Equal(PROJEKTNEW.Berechnung.LateralGrenzlastBerechnung.Grenzlast.length, Zeilen(form.DataGridViewErgebnisLVLG1))
+        Assert.True(Zeilen(form.DataGridViewErgebnisLVLG1) >= 3)
     End Sub
 
     <Fact>
