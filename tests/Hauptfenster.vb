@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports System.Runtime.Serialization
 Imports SytaTia
 
@@ -62,7 +62,8 @@ Public Module Hauptfenster
     ''' <summary>
     ''' Starts the calculation as the calculate icon does and lets the message boxes be closed
     ''' until its thread has ended. The main window is hidden meanwhile: the calculation thread
-    ''' writes TextBoxALP6 while the test thread would paint it, and under Mono that race now and
+    ''' writes controls (progress bar, icons, result pages) while the test thread would paint
+    ''' them, and under Mono that race now and
     ''' then throws, on the calculation thread (the calculation then ends "not successfully
     ''' completed") or in painting on the test thread (without a ThreadException handler Mono
     ''' answers with Application.Exit, which disposes every open form). Garbage fonts are finalized
