@@ -75,7 +75,6 @@ Public Class AxialTests
         Assert.True(Math.Abs(erwartet - tatsaechlich) <= relativ * Math.Max(1.0, Math.Abs(erwartet)), "expected " & erwartet & ", got " & tatsaechlich)
     End Sub
 
-
 #End Region
 
 #Region "1 Axiale Tragfähigkeit"

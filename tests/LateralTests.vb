@@ -1,4 +1,4 @@
-﻿Imports SytaTia
+Imports SytaTia
 
 ''' <summary>
 ''' The lateral jobs of the calculate icon, entered through the form: a steel tube pile of 10 m
@@ -21,14 +21,19 @@ Public Class LateralTests
         Eintragen(form.DataGridView1, 3, 0, "10")
         Eintragen(form.DataGridView1, 4, 0, "1")
         Eintragen(form.DataGridView1, 5, 0, "0.05")
+        Boden(form, methode, bodenUnterkante)
+        Return form
+    End Function
+
+    ''' <summary>The soil layer on the lateral soil page, its method chosen as in Projekt.</summary>
+    Private Shared Sub Boden(form As ProjektMaske, methode As Integer?, Optional bodenUnterkante As String = "20")
         Zeigen(form, form.TabPageINPUT3)
         If methode.HasValue Then MethodeWaehlen(form.DataGridView4, 0, methode.Value)
         Eintragen(form.DataGridView4, 3, 0, bodenUnterkante)
         Eintragen(form.DataGridView4, 4, 0, "10")
         Eintragen(form.DataGridView4, 5, 0, "35")
         Eintragen(form.DataGridView4, 6, 0, "20000")
-        Return form
-    End Function
+    End Sub
 
     ''' <summary>Horizontal head load H and moment M on the load page.</summary>
     Private Shared Sub Kopflast(form As ProjektMaske, h As String, m As String)
@@ -258,11 +263,7 @@ Public Class LateralTests
         Next
 
         Meldungen.Clear()
-        Zeigen(form, form.TabPageINPUT3)
-        MethodeWaehlen(form.DataGridView4, 0, 2)
-        Eintragen(form.DataGridView4, 4, 0, "10")
-        Eintragen(form.DataGridView4, 5, 0, "35")
-        Eintragen(form.DataGridView4, 6, 0, "20000")
+        Boden(form, 2)
         Rechnen(form)
         Zeigen(form, form.TabPageLATOUTPUT5)
         Assert.Equal(PROJEKTNEW.Berechnung.LateralGrenzlastBerechnung.Grenzlast.length, Zeilen(form.DataGridViewErgebnisLVLG1))
