@@ -32,7 +32,7 @@ Public Class ApplicationFontCollection
 
     Public Sub AddMemoryFont(ByVal font As Stream)
         ' Reads from the stream's current position. The stream length must fit in an Integer.
-        Dim buffer(CInt(font.Length)) As Byte
+        Dim buffer(CInt(font.Length) - 1) As Byte
         font.Read(buffer, 0, CInt(font.Length))
         AddMemoryFont(buffer)
     End Sub
