@@ -159,7 +159,7 @@ Module AxialTragfaehigkeitInINI
             .Location = New Point(15, LocationY)
             .Name = DataPropertyName
             .Text = TextName
-            .Font = New Font(My.Application.Fonts.Families(0), 10, Drawing.FontStyle.Regular)
+            .Font = New Font(My.Application.Fonts.Families(0), 10, FontStyle)
             .Size = New Size(500, 20)
         End With
         EingabeForm.PanelAB4.Controls.Add(LabelName)
