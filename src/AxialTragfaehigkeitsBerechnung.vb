@@ -809,7 +809,7 @@
                         MantelZugAeussereBerechnung.setElement(getMantelReibungZugAeussereNGI05_Sand(i, tiefschicht), tiefschicht)
 
                         MantelIncDruckAeussere.setElement(MantelDruckAeussereBerechnung.getElement(tiefschicht) * le.getElement(tiefschicht) * Umfang0Vector.getElement(tiefschicht), tiefschicht)
-                        MantelIncDruckInnere.setElement(MantelDruckInnereBerechnung.getElement(tiefschicht) * le.getElement(tiefschicht) * Umfang0Vector.getElement(tiefschicht), tiefschicht)
+                        MantelIncDruckInnere.setElement(MantelDruckInnereBerechnung.getElement(tiefschicht) * le.getElement(tiefschicht) * UmfangiVector.getElement(tiefschicht), tiefschicht)
                         MantelIncZugAeussere.setElement(MantelZugAeussereBerechnung.getElement(tiefschicht) * le.getElement(tiefschicht) * Umfang0Vector.getElement(tiefschicht), tiefschicht)
                         ' NGI-05 gives no inner tension friction, so its increment is zero.
                         MantelIncZugInnere.setElement(0, tiefschicht)
