@@ -372,7 +372,7 @@ Module AxialVerformungOutINI
                 If Width <= 30 Then Width = 30
                 .Width = Width
                 .DefaultCellStyle.Alignment() = DataGridViewContentAlignment.MiddleCenter
-                .HeaderCell.Style.Font() = New System.Drawing.Font(My.Application.Fonts.Families(0), 10, System.Drawing.FontStyle.Regular)
+                .DefaultCellStyle.Font() = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Regular)
 
             End If
 
