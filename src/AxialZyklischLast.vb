@@ -501,11 +501,11 @@ Imports System.Drawing.Drawing2D
             Try
                 ' Each series is named after the row's mean load in column 0, so mean loads must
                 ' differ between rows for the names to be unique.
-                EingabeForm.Chart1.Series.Add(DruckPacketTable(i + 1)(0).ToString())
+                Dim SerieP As System.Windows.Forms.DataVisualization.Charting.Series = EingabeForm.Chart1.Series.Add(DruckPacketTable(i + 1)(0).ToString())
                 ' DataBindY binds the whole row, including the mean load in column 0. RemoveAt(0)
                 ' then drops that value so only cycle counts remain as bars.
-                EingabeForm.Chart1.Series(i).Points.DataBindY(New IEnumerable() {DruckPacketTable(i + 1)})
-                EingabeForm.Chart1.Series(i).Points.RemoveAt(0)
+                SerieP.Points.DataBindY(New IEnumerable() {DruckPacketTable(i + 1)})
+                SerieP.Points.RemoveAt(0)
             Catch ex As Exception
             End Try
         Next
@@ -550,13 +550,13 @@ Imports System.Drawing.Drawing2D
 
         ' Same naming rule as the compression chart: the unnamed area becomes ChartArea1.
         EingabeForm.Chart2.ChartAreas.Add(ChartAreaP)
-        For i As Integer = 0 To DruckPacketTable.Count - 2 Step +1
+        For i As Integer = 0 To ZugPacketTable.Count - 2 Step +1
             Try
                 ' Series names come from the tension mean loads in column 0, one series per row
                 ' after the header row.
-                EingabeForm.Chart2.Series.Add(ZugPacketTable(i + 1)(0).ToString())
-                EingabeForm.Chart2.Series(i).Points.DataBindY(New IEnumerable() {ZugPacketTable(i + 1)})
-                EingabeForm.Chart2.Series(i).Points.RemoveAt(0)
+                Dim SerieP As System.Windows.Forms.DataVisualization.Charting.Series = EingabeForm.Chart2.Series.Add(ZugPacketTable(i + 1)(0).ToString())
+                SerieP.Points.DataBindY(New IEnumerable() {ZugPacketTable(i + 1)})
+                SerieP.Points.RemoveAt(0)
             Catch ex As Exception
             End Try
         Next
