@@ -196,14 +196,13 @@ Module Axialtz_Qz_KurvenOut
                 Eingabeform.DataGridViewErgebnisAVK2.Rows.Clear()
                 For i = 0 To PROJEKTNEW.Berechnung.tz_QzKurvenBerechnung.QZKurven(j).Count - 1
                     For k = 0 To PROJEKTNEW.Berechnung.tz_QzKurvenBerechnung.QZKurven(j)(i)(0).length - 1
-                        Eingabeform.DataGridViewErgebnisAVK2.Rows.Add()
-                        ' Row index k + 6i + i = k + 7i holds only if every curve has exactly
-                        ' seven points. For example, curve i = 2 with point k = 3 goes to row 17.
-                        ' With fewer points the index runs past the added rows.
-                        Eingabeform.DataGridViewErgebnisAVK2.Item(0, (k + i * 6 + i)).Value = k + 1
-                        Eingabeform.DataGridViewErgebnisAVK2.Item(1, k + i * 6 + i).Value = .getElement(i).ToString
-                        Eingabeform.DataGridViewErgebnisAVK2.Item(2, k + i * 6 + i).Value = PROJEKTNEW.Berechnung.tz_QzKurvenBerechnung.QZKurven(j)(i)(0).getElement(k).ToString
-                        Eingabeform.DataGridViewErgebnisAVK2.Item(3, k + i * 6 + i).Value = PROJEKTNEW.Berechnung.tz_QzKurvenBerechnung.QZKurven(j)(i)(1).getElement(k).ToString
+                        Dim zeileQZ As Integer = Eingabeform.DataGridViewErgebnisAVK2.Rows.Add()
+                        ' The values go into the row just added, so curves of any point count
+                        ' follow one another without gaps.
+                        Eingabeform.DataGridViewErgebnisAVK2.Item(0, zeileQZ).Value = k + 1
+                        Eingabeform.DataGridViewErgebnisAVK2.Item(1, zeileQZ).Value = .getElement(i).ToString
+                        Eingabeform.DataGridViewErgebnisAVK2.Item(2, zeileQZ).Value = PROJEKTNEW.Berechnung.tz_QzKurvenBerechnung.QZKurven(j)(i)(0).getElement(k).ToString
+                        Eingabeform.DataGridViewErgebnisAVK2.Item(3, zeileQZ).Value = PROJEKTNEW.Berechnung.tz_QzKurvenBerechnung.QZKurven(j)(i)(1).getElement(k).ToString
                     Next
                 Next
 
