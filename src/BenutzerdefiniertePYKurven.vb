@@ -146,17 +146,16 @@ Public Class BenutzerdefiniertePYKurven
             Next
             ' The row count comes from the first Y curve, so a longer later curve has no rows
             ' for its extra values.
-            For rowR = 0 To YKurvenImp(0).Count - 1
+            For rowR = 0 To If(YKurvenImp.Count > 0, YKurvenImp(0).Count, 0) - 1
                 EingabeForm.DataGridView4.Rows.Add()
             Next
             For j = 0 To ZKurvenImp.Count - 1
                 For rowR = 0 To YKurvenImp(j).Count - 1
-                    ' Depth j fills column j*2 with Y and column j*2+1 with P. The P loop uses
-                    ' the Y length, so each P curve needs at least as many values as its Y
-                    ' curve.
+                    ' Depth j fills column j*2 with Y and column j*2+1 with P. The P loop stops
+                    ' at the shorter of the Y and P curves.
                     EingabeForm.DataGridView4.Item(j * 2, rowR).Value = YKurvenImp(j).getElement(rowR).ToString
                 Next
-                For rowR2 = 0 To YKurvenImp(j).Count - 1
+                For rowR2 = 0 To Math.Min(YKurvenImp(j).Count, PKurvenImp(j).Count) - 1
                     EingabeForm.DataGridView4.Item(j * 2 + 1, rowR2).Value = PKurvenImp(j).getElement(rowR2).ToString
                 Next
             Next
