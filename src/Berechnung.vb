@@ -1104,7 +1104,8 @@ Public Class Berechnung
                 ' layer. Every property list gets a copy of that layer's value at i. Insert(i,
                 ' list(i)) reads the value before inserting, so the copy comes from the layer
                 ' being split.
-                PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT.Insert(i, newbodenUT)
+                Dim schichtOT As Double = If(i = 0, 0.0, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT(i - 1))
+                PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT.Insert(i, Math.Round(newbodenUT, Me.GenauigkeitDis))
                 PROJEKTNEW.Eingabedaten.Bodenschicht.bodenGamma.Insert(i, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenGamma(i))
                 PROJEKTNEW.Eingabedaten.Bodenschicht.bodenPhi.Insert(i, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenPhi(i))
 
@@ -1115,12 +1116,13 @@ Public Class Berechnung
                     PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukUnten.Insert(i, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukUnten(i))
                 Else
                     ' This splits the linear cu of layer i at the new depth. The value m = top +
-                    ' (bottom − top) / bodenUT(i + 1) × newbodenUT becomes the bottom of the upper
+                    ' (bottom − top) / (bodenUT(i + 1) − schichtOT) × (newbodenUT − schichtOT)
+                    ' becomes the bottom of the upper
                     ' part and the top of the lower part, while the original top and bottom stay
                     ' at the outer ends. bodenUT(i + 1) is the original layer bottom because the
-                    ' new depth was just inserted at i. Example: top 20, bottom 40, bottom depth
-                    ' 10 and new depth 9.92 give m = 39.84.
-                    PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukOben.Insert(i + 1, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukOben(i) + (PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukUnten(i) - PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukOben(i)) / PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT(i + 1) * newbodenUT)
+                    ' new depth was just inserted at i. Example for a layer starting at the
+                    ' surface: top 20, bottom 40, bottom depth 10 and new depth 9.92 give m = 39.84.
+                    PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukOben.Insert(i + 1, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukOben(i) + (PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukUnten(i) - PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukOben(i)) / (PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT(i + 1) - schichtOT) * (newbodenUT - schichtOT))
                     ' This reads the value just inserted at i + 1, so Unten(i) = m and Unten(i +
                     ' 1) = the original bottom.
                     PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukUnten.Insert(i, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenCukOben(i + 1))
@@ -1138,7 +1140,7 @@ Public Class Berechnung
                     PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcUnten.Insert(i, PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcUnten(i))
                 Else
                     ' qc is split and later restored in the same way as cu above.
-                    PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcOben.Insert(i + 1, PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcOben(i) + (PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcUnten(i) - PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcOben(i)) / PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT(i + 1) * newbodenUT)
+                    PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcOben.Insert(i + 1, PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcOben(i) + (PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcUnten(i) - PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcOben(i)) / (PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT(i + 1) - schichtOT) * (newbodenUT - schichtOT))
                     PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcUnten.Insert(i, PROJEKTNEW.Eingabedaten.Bodenschicht.AxialeTragfaehigkeit.bodenqcOben(i + 1))
                 End If
 
