@@ -454,6 +454,11 @@ Public Class Berechnungsverfahren
     Public Function getDecimalStellenDiscretisierung() As Boolean
         Dim correleationOk As Boolean = True
         Dim projectAccuracy As Integer = PROJEKTNEW.Berechnung.GenauigkeitDis
+        ' Zero increments give no element length; the increment check of the calculation reports
+        ' them.
+        If anzahlInkremente = 0 Then
+            Return correleationOk
+        End If
 
         With PROJEKTNEW.Eingabedaten.Pfahleigenschaften.Pfahlsektion.pfahlUT
             Dim incrementDifference As Double = .Item(.Count - 1) / anzahlInkremente
