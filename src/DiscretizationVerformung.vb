@@ -62,6 +62,7 @@ Module DiscretizationVerformung
             Dim X25 As Double
             If bodenKlassifikationVector.getElement(i) = 0 Then
                 X0 = Double.PositiveInfinity
+                out.setElement(X0, i)
             ElseIf bodenKlassifikationVector.getElement(i) = 1 Then
                 Kpgh = getKpgh(WinkelReibungswinkelVector.getElement(i))
                 ' Class 1. Example: with z = 4 and D = 1, z^1.5 = 8 and D^0.5 = 1. With a 45
