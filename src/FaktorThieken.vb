@@ -29,9 +29,9 @@ Module FaktorThieken
         For i As Integer = InitialIndex + 1 To FinalIndex - 1
             ' A position counts only while |y| still rises toward the next one, and the index
             ' stored is i + 1. Example: y = 1, 2, 3, 2 over 0 to 3 returns 2.
-            If Math.Abs(y.getElement(i)) < Math.Abs(y.getElement(i + 1)) AndAlso Math.Abs(yMax) < Math.Abs(y.getElement(i)) Then
+            If Math.Abs(y.getElement(i)) < Math.Abs(y.getElement(i + 1)) AndAlso Math.Abs(yMax) < Math.Abs(y.getElement(i + 1)) Then
                 ymaxIndex = i + 1
-                yMax = Math.Abs(y.getElement(i))
+                yMax = Math.Abs(y.getElement(i + 1))
             End If
         Next
         Return ymaxIndex
