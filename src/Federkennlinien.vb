@@ -110,16 +110,16 @@ Module Federkennlinien
 
         Dim qz As Double
 
-        If uz < 0.002 * pfahlD Then
-            qz = uz / (0.002 * pfahlD) * 0.25 * PileTipBearingList
-        ElseIf uz < 0.013 * pfahlD Then
-            qz = (uz - 0.002 * pfahlD) / (0.011 * pfahlD) * 0.25 * PileTipBearingList + 0.25 * PileTipBearingList
-        ElseIf uz < 0.042 * pfahlD Then
-            qz = (uz - 0.013 * pfahlD) / (0.029 * pfahlD) * 0.25 * PileTipBearingList + 0.5 * PileTipBearingList
-        ElseIf uz < 0.073 * pfahlD Then
-            qz = (uz - 0.042 * pfahlD) / (0.031 * pfahlD) * 0.15 * PileTipBearingList + 0.75 * PileTipBearingList
-        ElseIf uz < 0.1 * pfahlD Then
-            qz = (uz - 0.073 * pfahlD) / (0.027 * pfahlD) * 0.1 * PileTipBearingList + 0.9 * PileTipBearingList
+        If Math.Abs(uz) < 0.002 * pfahlD Then
+            qz = Math.Abs(uz) / (0.002 * pfahlD) * 0.25 * PileTipBearingList
+        ElseIf Math.Abs(uz) < 0.013 * pfahlD Then
+            qz = (Math.Abs(uz) - 0.002 * pfahlD) / (0.011 * pfahlD) * 0.25 * PileTipBearingList + 0.25 * PileTipBearingList
+        ElseIf Math.Abs(uz) < 0.042 * pfahlD Then
+            qz = (Math.Abs(uz) - 0.013 * pfahlD) / (0.029 * pfahlD) * 0.25 * PileTipBearingList + 0.5 * PileTipBearingList
+        ElseIf Math.Abs(uz) < 0.073 * pfahlD Then
+            qz = (Math.Abs(uz) - 0.042 * pfahlD) / (0.031 * pfahlD) * 0.15 * PileTipBearingList + 0.75 * PileTipBearingList
+        ElseIf Math.Abs(uz) < 0.1 * pfahlD Then
+            qz = (Math.Abs(uz) - 0.073 * pfahlD) / (0.027 * pfahlD) * 0.1 * PileTipBearingList + 0.9 * PileTipBearingList
         Else
             qz = PileTipBearingList
         End If
