@@ -326,9 +326,9 @@ Module GrafikFormat
         ' Only the upper horizontal limit is fixed, to the last x value. The lower one stays
         ' automatic.
         Template.GraphPane.XAxis.Scale.Max = x(x.Count - 1)
-        ProjektMaske.TemplateZLD1.GraphPane.YAxis.Scale.MinAuto = True
-        ProjektMaske.TemplateZLD1.GraphPane.YAxis.Scale.MaxAuto = True
-        ProjektMaske.TemplateZLD1.AxisChange()
+        Template.GraphPane.YAxis.Scale.MinAuto = True
+        Template.GraphPane.YAxis.Scale.MaxAuto = True
+        Template.AxisChange()
         Template.Refresh()
 
     End Sub
