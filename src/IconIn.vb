@@ -915,10 +915,9 @@ Module IconIn
         If saveFileProjektDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             Dim File_Name As String = IO.Path.GetFileName(saveFileProjektDialog.FileName)
-            ' Assumes a four-character extension such as ".txt". For example, "DatenExport.txt"
-            ' becomes "DatenExport". Any other extension length cuts the wrong characters, and a
-            ' name shorter than 4 characters makes Remove throw.
-            File_Name = File_Name.Remove(File_Name.Length - 4, 4)
+            ' Drops the extension, whatever its length. For example, "DatenExport.txt"
+            ' becomes "DatenExport".
+            File_Name = IO.Path.GetFileNameWithoutExtension(File_Name)
 
             ' The trailer line is "* " plus the file name without extension. The two line breaks
             ' end that line and leave one empty line after it.
