@@ -45,6 +45,7 @@ Module IconOut
                         AxialGrenzzustandOut.NummerGrafikAxialGrenzzustand = AxialGrenzzustandOut.NummerGrafikAxialGrenzzustand - 1
                     Else
                         AxialGrenzzustandOut.NummerGrafikAxialGrenzzustand = PROJEKTNEW.Eingabedaten.anzahlLoadNachBerechnung
+                        If AxialGrenzzustandOut.NummerGrafikAxialGrenzzustand = -1 Then AxialGrenzzustandOut.NummerGrafikAxialGrenzzustand = 0
                     End If
 
                     'Before new displaying - screen should be clean
