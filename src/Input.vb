@@ -116,8 +116,11 @@ Module Input
             fs = File.Create(ProjektMaske.SaveFileDialog.FileName, 2)
             Projekt.Eingabedaten.Projektdaten.FileNameFullpath = ProjektMaske.SaveFileDialog.FileName
 
-            Formatter.Serialize(fs, Projekt)
-            fs.Close()
+            Try
+                Formatter.Serialize(fs, Projekt)
+            Finally
+                fs.Close()
+            End Try
 
             If PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Sprache Then
                 Analysebeschreibung(ProjektMaske, "Projekt " & q & PROJEKTNEW.Eingabedaten.Projektdaten.Name & q & " wurde gespeichert unter: " & PROJEKTNEW.Eingabedaten.Projektdaten.FileNameFullpath, MsgBoxStyle.Information)
@@ -145,8 +148,11 @@ Module Input
             ' Projektdaten von FileStream beziehen 
             Dim fs As FileStream
             fs = File.Create(PROJEKTNEW.Eingabedaten.Projektdaten.FileNameFullpath, 2)
-            Formatter.Serialize(fs, Projekt)
-            fs.Close()
+            Try
+                Formatter.Serialize(fs, Projekt)
+            Finally
+                fs.Close()
+            End Try
 
             If PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Sprache Then
                 Analysebeschreibung(ProjektMaske, "Projekt " & q & PROJEKTNEW.Eingabedaten.Projektdaten.Name & q & " wurde gespeichert unter: " & PROJEKTNEW.Eingabedaten.Projektdaten.FileNameFullpath, MsgBoxStyle.Information)
@@ -200,8 +206,12 @@ Module Input
         If EingabeForm.OpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Dim fs As FileStream
             fs = New System.IO.FileStream(EingabeForm.OpenFileDialog.FileName, System.IO.FileMode.Open)
-            Dim myObj As Projekt = Formatter.Deserialize(fs)
-            fs.Close()
+            Dim myObj As Projekt
+            Try
+                myObj = Formatter.Deserialize(fs)
+            Finally
+                fs.Close()
+            End Try
             Dim ProjektB As Projekt = myObj
             ProjektB.Eingabedaten.Projektdaten.FileNameFullpath = EingabeForm.OpenFileDialog.FileName
             Return ProjektB
