@@ -428,8 +428,8 @@ Public Class LateralGrenzzustandBerechnung
             ' element, e.g. 3, 5, 2 becomes 3, 8, 10.
             AkkuBhGd(i).accumulationVector()
             '----------------------------------------------------------------------------------------------------------------------
-            AkkuBhQd.Add(New Vector(BhQk(i).changeSign(1, TiefeZVector) + 1))
-            AkkuBhQd(i).replaceVector(BhQd(i), BhQk(i).changeSign(1, TiefeZVector))
+            AkkuBhQd.Add(New Vector(BhGQk(i).changeSign(1, TiefeZVector) + 1))
+            AkkuBhQd(i).replaceVector(BhQd(i), BhGQk(i).changeSign(1, TiefeZVector))
             AkkuBhQd(i).absVector()
             AkkuBhQd(i).accumulationVector()
             '----------------------------------------------------------------------------------------------------------------------
