@@ -320,7 +320,7 @@ Public Class LateralSteifigkeitsmatrixSingleBerechnung
                 Else
                     Output.AnalyseBeschreibungAusfuehrung(EingabeForm, "The maximum deflection is exceeded!" & vbNewLine)
                 End If
-            ElseIf s1 >= anzahlIteration - 1 Or s2 >= anzahlIteration - 1 Or s3 >= anzahlIteration - 1 Or s4 >= anzahlIteration - 1 Or s5 >= anzahlIteration - 1 Or s6 >= anzahlIteration - 1 Or s7 >= anzahlIteration - 1 Or s8 >= anzahlIteration - 1 Or aktBerechnung.changeNummeric = False Then
+            ElseIf s1 > anzahlIteration - 1 Or s2 > anzahlIteration - 1 Or s3 > anzahlIteration - 1 Or s4 > anzahlIteration - 1 Or s5 > anzahlIteration - 1 Or s6 > anzahlIteration - 1 Or s7 > anzahlIteration - 1 Or s8 > anzahlIteration - 1 Or aktBerechnung.changeNummeric = False Then
                 If Sprache Then
                     Output.AnalyseBeschreibungAusfuehrung(EingabeForm, "Das Gleichgewichtssystem ist nicht gefunden!" & vbNewLine)
                 Else
