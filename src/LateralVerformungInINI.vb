@@ -203,7 +203,7 @@ Module LateralVerformungInINI
         AddLabelLateralBoden(EingabeForm, "LabelLB3", "Z" & Chr(197) & Chr(203) & Chr(211) & Chr(211) & Chr(203) & Chr(202) & ": Tiefe untere Schichtgrenze", 95, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB4", "γ': Bodenwichte", 115, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB5", "φ': Reibungswinkel des Bodens", 135, FontStyle.Regular)
-        AddLabelLateralBoden(EingabeForm, "LabelLB6", "k: Beiwert der Anfangssteifigkeit", 155, FontStyle.Regular)
+        AddLabelLateralBoden(EingabeForm, "LabelLB6", "k" & Chr(192) & Chr(232) & Chr(199) & ": Beiwert der Anfangssteifigkeit", 155, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB7", "E" & Chr(209) & Chr(219) & Chr(207) & Chr(225) & Chr(224) & ": Referenzwert des Steifemoduls", 175, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB8", "λç" & Chr(209) & " ; aë: Exponent des Steifemoduls / Exponent der Methode Wiemann", 195, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB9", "G" & Chr(218) & Chr(219) & Chr(207) & Chr(225) & Chr(224) & ": Referenzwert des dynamischen Schubmoduls", 215, FontStyle.Regular)

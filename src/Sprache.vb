@@ -334,7 +334,7 @@ Module Sprache
         AddLabelLateralBoden(EingabeForm, "LabelLB3", "Z" & Chr(197) & Chr(203) & Chr(211) & Chr(211) & Chr(203) & Chr(202) & ": Lower Layer Boundary", 95, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB4", ChrW(947) & "': Soil Unit Weight", 115, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB5", ChrW(966) & "': Internal Friction Angle", 135, FontStyle.Regular)
-        AddLabelLateralBoden(EingabeForm, "LabelLB6", "k: Initial Stiffness Coefficient", 155, FontStyle.Regular)
+        AddLabelLateralBoden(EingabeForm, "LabelLB6", "k" & Chr(192) & Chr(232) & Chr(199) & ": Initial Stiffness Coefficient", 155, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB7", "E" & Chr(209) & Chr(219) & Chr(207) & Chr(225) & Chr(224) & ": Reference Value of Soil Stiffness Modulus", 175, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB8", "λç" & Chr(209) & " ; aë: Exponent of Stiffness Modulus ; Exponent of Wiemann Method", 195, FontStyle.Regular)
         AddLabelLateralBoden(EingabeForm, "LabelLB9", "G" & Chr(218) & Chr(219) & Chr(207) & Chr(225) & Chr(224) & ": Reference Value of Dynamic Shear Modulus", 215, FontStyle.Regular)
