@@ -41,7 +41,7 @@ Module LateralVerformungOut
     End Sub
 
     ''' <summary>
-    ''' Clears charts LV1 to LV9 and grids LV1 to LV7. The table routine writes by row index, so the
+    ''' Clears charts LV1 to LV9 and grids LV1 to LV9. The table routine writes by row index, so the
     ''' grids it fills need to be empty first.
     ''' </summary>
     Public Sub projektLateralVerformungSauber(ByVal Eingabeform As ProjektMaske)
@@ -63,6 +63,8 @@ Module LateralVerformungOut
         Eingabeform.DataGridViewErgebnisLV5.Rows.Clear()
         Eingabeform.DataGridViewErgebnisLV6.Rows.Clear()
         Eingabeform.DataGridViewErgebnisLV7.Rows.Clear()
+        Eingabeform.DataGridViewErgebnisLV8.Rows.Clear()
+        Eingabeform.DataGridViewErgebnisLV9.Rows.Clear()
     End Sub
 
 #Region "Lateraleverformung"
