@@ -546,13 +546,12 @@
 
                     PYKurven(PYKURVENCount).Add(New List(Of Vector))
 
-                    PYKurven(PYKURVENCount)(i).Add(New Vector(YKurven(PYKURVENCount).Count))
-                    PYKurven(PYKURVENCount)(i).Add(New Vector(PKurven(PYKURVENCount).Count))
+                    PYKurven(PYKURVENCount)(i).Add(New Vector(YKurven(i).Count))
+                    PYKurven(PYKURVENCount)(i).Add(New Vector(PKurven(i).Count))
 
-                    ' User tables take no part in YList or u. Both vectors are sized from table
-                    ' PYKURVENCount, but the values are read from table i, so table i must hold at
-                    ' least as many entries as table PYKURVENCount.
-                    For j As Integer = 0 To YKurven(PYKURVENCount).Count - 1 Step 1
+                    ' User tables take no part in YList or u. Both vectors are sized from table i,
+                    ' the same table the values are read from.
+                    For j As Integer = 0 To YKurven(i).Count - 1 Step 1
                         PYKurven(PYKURVENCount)(i)(0).setElement(YKurven(i).getElement(j), j)
                         PYKurven(PYKURVENCount)(i)(1).setElement(PKurven(i).getElement(j), j)
                     Next
