@@ -405,7 +405,7 @@ Public Class Pfahlsektion
 
         ' A comparison with NaN is always False, so a missing D or t leads to NaN here instead of
         ' a number.
-        If pfahlt.Item(pfahlNummer) < pfahlD.Item(pfahlNummer) And pfahlD.Item(pfahlNummer) >= 0 And pfahlt.Item(pfahlNummer) >= 0 Then
+        If 2 * pfahlt.Item(pfahlNummer) <= pfahlD.Item(pfahlNummer) And pfahlD.Item(pfahlNummer) >= 0 And pfahlt.Item(pfahlNummer) >= 0 Then
             ' Annular area π/4·(D² − (D − 2t)²). For example, D = 0.5 and t = 0.01 give π/4·(0.25
             ' − 0.2304) ≈ 0.015394.
             pfahlRF.Item(pfahlNummer) = Math.PI / 4 * (pfahlD.Item(pfahlNummer) ^ 2 - (pfahlD.Item(pfahlNummer) - 2 * pfahlt.Item(pfahlNummer)) ^ 2)
@@ -428,7 +428,7 @@ Public Class Pfahlsektion
         Else
             pfahlKF.Item(pfahlNummer) = (Double.NaN)
         End If
-        If pfahlt.Item(pfahlNummer) < pfahlD.Item(pfahlNummer) And pfahlD.Item(pfahlNummer) >= 0 And pfahlt.Item(pfahlNummer) >= 0 Then
+        If 2 * pfahlt.Item(pfahlNummer) <= pfahlD.Item(pfahlNummer) And pfahlD.Item(pfahlNummer) >= 0 And pfahlt.Item(pfahlNummer) >= 0 Then
             ' Moment of inertia of a tube, π/4·(R⁴ − r⁴) with R = D/2 and r = R − t. For example,
             ' D = 0.5 and t = 0.01 give π/4·(0.00390625 − 0.00331776) ≈ 0.00046220.
             pfahlI.Item(pfahlNummer) = Math.PI / 4 * ((pfahlD.Item(pfahlNummer) / 2) ^ 4 - ((pfahlD.Item(pfahlNummer) / 2) - pfahlt.Item(pfahlNummer)) ^ 4)
