@@ -97,11 +97,12 @@ Partial Public Class ProjektMaske
                         Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
                         'Werden die Daten aus dem User-File geladen
-                        Dim fsDeserialize As New System.IO.FileStream(commandLineArgs(1), IO.FileMode.Open)
+                        Using fsDeserialize As New System.IO.FileStream(commandLineArgs(1), IO.FileMode.Open)
 
-                        PROJEKTNEW = formatter.Deserialize(fsDeserialize)
-                        'Die Jobdatei wird geschlossen
-                        fsDeserialize.Close()
+                            PROJEKTNEW = formatter.Deserialize(fsDeserialize)
+                            'Die Jobdatei wird geschlossen
+                            fsDeserialize.Close()
+                        End Using
                         PROJEKTNEW.Eingabedaten.Projektdaten.FileNameFullpath = commandLineArgs(1)
                         MaskeProjektInitialize(Me)
                         MaskeInputLaden(Me)
