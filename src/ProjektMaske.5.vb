@@ -127,7 +127,7 @@ Partial Public Class ProjektMaske
         If ComboBoxLB13.SelectedIndex = 0 Then
             PROJEKTNEW.Eingabedaten.Bodenschicht.Verformung.GeschichteteBoden = 0
         ElseIf ComboBoxLB13.SelectedIndex = 1 Then
-            PROJEKTNEW.Eingabedaten.Bodenschicht.Verformung.GeschichteteBoden = 0
+            PROJEKTNEW.Eingabedaten.Bodenschicht.Verformung.GeschichteteBoden = 1
         End If
         PROJEKTNEW.Eingabedaten.Bodenschicht.Verformung.aktualisierenBodenLateralCell4(Me)
     End Sub
