@@ -12,9 +12,8 @@ Partial Public Class ProjektMaske
         For idx As Integer = 0 To sender.TabPages.Count - 1
 
             ' Get the tab's bounding rectangle.
-            Dim font_to_use As New Font(My.Application.Fonts.Families(0), 10,
-                FontStyle.Regular, GraphicsUnit.Point)
-            Using font_brush As New SolidBrush(Color.Black)
+            Using font_to_use As New Font(My.Application.Fonts.Families(0), 10,
+                FontStyle.Regular, GraphicsUnit.Point), font_brush As New SolidBrush(Color.Black)
 
                 Dim tab_rect As Rectangle = sender.GetTabRect(idx)
 
