@@ -123,6 +123,8 @@ Public Class SADruckMatrixReihenfolgeBerechnung
 
                     'Variable x zurücksetzen
                     x = 0
+                    ' Ohne Treffer kommt der neue Wert ans Ende, wie in der Zug-Reihenfolge
+                    iAktuell = Me.MatrixReihenfolge(0).Count
 
                     ' k (Zeile) wird gleich 0 gesetzt. Solange k kleiner ist als die Breite der Reihenfolge-Matrix, wird die Methode durchlaufen. 
                     For k = 0 To Me.MatrixReihenfolge(0).Count - 1
