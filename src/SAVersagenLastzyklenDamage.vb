@@ -17,12 +17,18 @@ Module SAVersagenLastzyklenDamage
             ' Starts at 10^6 cycles. Each pass scales the value by 1 + |error|: up when the
             ' computed Xzykl is too high, down when too low, e.g. error 0.1 gives ×1.1. The value
             ' stays positive, so Log10 is defined. There is no pass limit; the loop ends only
-            ' within tolerance or below 0.25, which returns 0.
+            ' within tolerance, below 0.25, which returns 0, or when the computed Xzykl is NaN,
+            ' which returns NaN.
             Do
                 Nventil = 0.5 + 0.67 * (Math.Log10(Versagen + 1) - 1.0746 * Math.Log10(Versagen))
                 aVer = 2 - 1.5 * (Math.Log10(Versagen + 1) - Math.Log10(Versagen))
 
                 XzyklBerechnet = Nventil * (1 - (1.11 ^ aVer * Xmitt ^ aVer)) + 0.1235 * Xmitt ^ aVer
+
+                If Double.IsNaN(XzyklBerechnet) Then
+                    Versagen = Double.NaN
+                    Exit Do
+                End If
 
                 ' "Annäherung"
                 If XzyklBerechnet - Xzykl > 0 Then
