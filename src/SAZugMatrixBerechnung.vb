@@ -375,6 +375,7 @@ Public Class SAZugMatrixReihenfolgeBerechnung
                     MatrixReihenfolge(3)(0) = Matrix(i1)(i2)
                 Else
                     Max = 0
+                    ElementIndex = MatrixReihenfolge(0).Count
                     For i3 As Integer = 0 To MatrixReihenfolge(0).Count - 1 Step 1
                         ' This keeps row 0 in descending order. The new value goes before the
                         ' first stored entry that is not larger than it and not negative. For
