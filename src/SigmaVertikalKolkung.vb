@@ -74,13 +74,13 @@ Module SigmaVertikalKolkung
 
 			'Spalte C
 			If PROJEKTNEW.Eingabedaten.Bodenschicht.bodenKolkniveau = False Then
-				' Finds the first entry beyond the limit depth. Such an entry must exist, and it
-				' must not be the first one, because i_lokal - 1 is read below.
-				Do Until kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk
+				' Finds the first entry beyond the limit depth, or stops after the last entry.
+				' The entry before it is read below.
+				Do Until i_lokal >= kennwertePfahl.Item(0).Count OrElse kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk
 					i_lokal += 1
 				Loop
 			ElseIf PROJEKTNEW.Eingabedaten.Bodenschicht.bodenKolkniveau = True Then
-				Do Until kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk + schichtDaten.bodenLokalKolk
+				Do Until i_lokal >= kennwertePfahl.Item(0).Count OrElse kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk + schichtDaten.bodenLokalKolk
 					i_lokal += 1
 				Loop
 			End If
@@ -88,9 +88,9 @@ Module SigmaVertikalKolkung
 			'[10]=[6]*(s*1/1)
 			vectorSigmav.Item(4).replaceVector(vectorSigmav.Item(3))
 			' Scales item 3 so that it equals item 1 at the last entry not beyond the limit.
-			' Example: 40 there against 50 in item 1 gives a factor of 1.25. A zero there leaves
-			' item 3 unscaled.
-			If vectorSigmav.Item(3).getElement(i_lokal - 1) <> 0.0 Then
+			' Example: 40 there against 50 in item 1 gives a factor of 1.25. A zero there, or no
+			' such entry, leaves item 3 unscaled.
+			If i_lokal > 0 AndAlso vectorSigmav.Item(3).getElement(i_lokal - 1) <> 0.0 Then
 				vectorSigmav.Item(4).multiplicationConstante(vectorSigmav.Item(1).getElement(i_lokal - 1) / vectorSigmav.Item(3).getElement(i_lokal - 1))
 			End If
 
@@ -171,18 +171,18 @@ Module SigmaVertikalKolkung
 
 			'Spalte C
 			If PROJEKTNEW.Eingabedaten.Bodenschicht.bodenKolkniveau = False Then
-				Do Until kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk
+				Do Until i_lokal >= kennwertePfahl.Item(0).Count OrElse kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk
 					i_lokal += 1
 				Loop
 			ElseIf PROJEKTNEW.Eingabedaten.Bodenschicht.bodenKolkniveau = True Then
-				Do Until kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk + schichtDaten.bodenLokalKolk
+				Do Until i_lokal >= kennwertePfahl.Item(0).Count OrElse kennwertePfahl.Item(0).getElement(i_lokal) > schichtDaten.bodenGrenztiefe + schichtDaten.bodenGlobalKolk + schichtDaten.bodenLokalKolk
 					i_lokal += 1
 				Loop
 			End If
 
 			'[10]=[6]*(s*1/1)
 			vectorSigmav.Item(4).replaceVector(vectorSigmav.Item(3))
-			If vectorSigmav.Item(3).getElement(i_lokal - 1) <> 0.0 Then
+			If i_lokal > 0 AndAlso vectorSigmav.Item(3).getElement(i_lokal - 1) <> 0.0 Then
 				vectorSigmav.Item(4).multiplicationConstante(vectorSigmav.Item(1).getElement(i_lokal - 1) / vectorSigmav.Item(3).getElement(i_lokal - 1))
 			End If
 
