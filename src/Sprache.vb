@@ -378,7 +378,7 @@ Module Sprache
         EingabeForm.LabelG2.Text = "Lateral Load:"
         ' PanelG4 holds one legend: a header at 10 and six rows from 35 to 135, 20 px apart.
         SauberControls(EingabeForm.PanelG4)
-        AddLabelGrenzzustandLast(EingabeForm, "LabelLast", "Einwirkung", 10, FontStyle.Bold)
+        AddLabelGrenzzustandLast(EingabeForm, "LabelLast", "Effect", 10, FontStyle.Bold)
         AddLabelGrenzzustandLast(EingabeForm, "LabelLast0", "V" & Chr(222) & Chr(219) & Chr(198) & ": Characteristic vertical Load, Permanent", 35, FontStyle.Regular)
         AddLabelGrenzzustandLast(EingabeForm, "LabelLast1", "H" & Chr(222) & Chr(219) & Chr(198) & ": Characteristic horizontal Load, Permanent", 55, FontStyle.Regular)
         AddLabelGrenzzustandLast(EingabeForm, "LabelLast2", "M" & Chr(222) & Chr(219) & Chr(198) & ": Characteristic Moment, Permanent", 75, FontStyle.Regular)
@@ -436,7 +436,7 @@ Module Sprache
         EingabeForm.RadioButtonZAZ2.Text = "Damage Accumulation"
         EingabeForm.LabelZAZ3.Text = "The Partial Safety Factors (Ultimate Limit State):"
         EingabeForm.LabelZAZ4.Text = "Factor Model (Cyclic):"
-        EingabeForm.CheckBoxZAZ1.Text = "Asymmetrische Tension alternating Load" & vbNewLine & "(Achmus)"
+        EingabeForm.CheckBoxZAZ1.Text = "Asymmetric Tension alternating Load" & vbNewLine & "(Achmus)"
     End Sub
     ''' <summary>
     ''' Mirror of EnglischSpracheIn with the same eleven steps in the same order. A step added to
@@ -751,7 +751,7 @@ Module Sprache
         EingabeForm.RadioButtonZAZ2.Text = "Schadensakkumulation"
         EingabeForm.LabelZAZ3.Text = "Teilsicherheitsbeiwerte (Grenzzustand GEO-2):"
         EingabeForm.LabelZAZ4.Text = "Modellfaktor (zyklisch):"
-        EingabeForm.CheckBoxZAZ1.Text = "Asymmetrische Druckwechsellast (Achmus)"
+        EingabeForm.CheckBoxZAZ1.Text = "Asymmetrische Zugwechsellast (Achmus)"
     End Sub
     ''' <summary>
     ''' Empties a panel before its legend is rebuilt. The While test is checked again after every
@@ -765,6 +765,7 @@ Module Sprache
         While Panel.Controls.Count > 0
             For Each ctrl As Control In Panel.Controls
                 Panel.Controls.Remove(ctrl)
+                ctrl.Dispose()
             Next
         End While
 
