@@ -275,11 +275,11 @@ Module SteifigkeitVector
 
             If Math.Abs(dduMax) > tolerance Then
 
-                If fqb.getElement(fqb.length - 1) < -fs1 Then
+                If (fs1 > 0 And fqb.getElement(fqb.length - 1) < -fs1) Or (fs1 < 0 And fqb.getElement(fqb.length - 1) > -fs1) Then
 
                     QbVector.setElement(qb.getElement(qb.length - 1) / (1.0 + Math.Abs(dduMax)), qb.length - 1)
 
-                ElseIf fs1 < 0 Then
+                ElseIf fs1 <> 0 Then
 
                     QbVector.setElement(qb.getElement(qb.length - 1) * (1.0 + Math.Abs(dduMax)), qb.length - 1)
 
