@@ -62,8 +62,8 @@
     Public Sub New(ByVal bodenLateralMethodeNew As List(Of Double), ByVal bodenApiKNew As List(Of Double), ByVal bodenEsrefNew As List(Of Double), ByVal bodenLambEsrefNew As List(Of Double), ByVal bodenG0refNew As List(Of Double), ByVal bodenLambG0refNew As List(Of Double), ByVal bodenPoissonNew As List(Of Double), ByVal bodenPrefNew As List(Of Double), ByVal bodenEpsilon50New As List(Of Double), ByVal bodenJNew As List(Of Double), ByVal BalkenmodelleNew As Integer, ByVal belastungsartNew As String, ByVal GeschichteteBodenNew As Integer, ByVal lateralGEO2ErdwiderstandNew As Double, ByVal lateralGEO2StaendEinwirkungNew As Double, ByVal lateralGEO2unguenVeraendEinwirkungNew As Double, ByVal AnfangskraftNew As Double, ByVal InkrementNew As Double, ByVal HebelarmNew As Double, ByVal HStartNew As Double, ByVal HEndeNew As Double, ByVal ΔHNumNew As Double, ByVal MStartNew As Double, ByVal MEndeNew As Double, ByVal ΔMNumNew As Double)
         ' The lists are stored by reference, not copied, so later changes the caller makes to them
         ' show up here, and the other way round. bodenC1, bodenC2, bodenC3 and bodenK0 have no
-        ' parameter. They stay as the empty lists created at their declarations, so they hold no
-        ' row even when the other lists do.
+        ' parameter. They get one NaN entry per row of bodenLateralMethode, so they hold as many
+        ' rows as it does.
         bodenLateralMethode = bodenLateralMethodeNew
         bodenApiK = bodenApiKNew
         bodenEsref = bodenEsrefNew
@@ -74,6 +74,12 @@
         bodenPref = bodenPrefNew
         bodenEpsilon50 = bodenEpsilon50New
         bodenJ = bodenJNew
+        For zeile As Integer = 0 To bodenLateralMethode.Count - 1
+            bodenC1.Add(Double.NaN)
+            bodenC2.Add(Double.NaN)
+            bodenC3.Add(Double.NaN)
+            bodenK0.Add(Double.NaN)
+        Next
         Me.Balkenmodelle = BalkenmodelleNew
         belastungsart = belastungsartNew
         GeschichteteBoden = GeschichteteBodenNew
