@@ -214,7 +214,7 @@
 
             ' Starts as zeros, which is what reaches getVectorSchnittgrößen if the loop never
             ' runs.
-            ZustandE = New Vector(leFederVector.Count)
+            ZustandE = New Vector(BodKofi(0).Count * 3)
             u.Add(New Vector(BodKofi(0).Count))
             y.Add(New Vector(BodKofi(0).Count))
             beta.Add(New Vector(BodKofi(0).Count))
