@@ -78,9 +78,9 @@ Module zyklischLastInINI
 
                         ' Read line
                         strLine = srData.ReadLine
-                        ' A plain split on commas. Every field becomes a string, and the table
-                        ' columns are untyped strings too.
-                        aryLine = strLine.Split(",".ToCharArray)
+                        ' A split on commas outside quoted fields. Every field becomes a string,
+                        ' and the table columns are untyped strings too.
+                        aryLine = SplitCsvZeile(strLine)
 
                         ' Create columns in the datatable
                         If objDataTable.Columns.Count <= 0 Then
@@ -167,7 +167,7 @@ Module zyklischLastInINI
 
                         ' Read line
                         strLine = srData.ReadLine
-                        aryLine = strLine.Split(",".ToCharArray)
+                        aryLine = SplitCsvZeile(strLine)
 
                         ' Create columns in the datatable
                         If objDataTable.Columns.Count <= 0 Then
@@ -219,6 +219,38 @@ Module zyklischLastInINI
 
 
     End Sub
+
+    Private Function SplitCsvZeile(ByVal strLine As String) As String()
+        Dim felder As New System.Collections.Generic.List(Of String)
+        Dim feld As New System.Text.StringBuilder
+        Dim inQuotes As Boolean = False
+        Dim i As Integer = 0
+        Do While i < strLine.Length
+            Dim c As Char = strLine(i)
+            If inQuotes Then
+                If c = """"c Then
+                    If i + 1 < strLine.Length AndAlso strLine(i + 1) = """"c Then
+                        feld.Append(""""c)
+                        i += 1
+                    Else
+                        inQuotes = False
+                    End If
+                Else
+                    feld.Append(c)
+                End If
+            ElseIf c = """"c Then
+                inQuotes = True
+            ElseIf c = ","c Then
+                felder.Add(feld.ToString())
+                feld.Length = 0
+            Else
+                feld.Append(c)
+            End If
+            i += 1
+        Loop
+        felder.Add(feld.ToString())
+        Return felder.ToArray()
+    End Function
 
 #End Region
 
