@@ -535,6 +535,13 @@ Public Class AxialTests
         Assert.StartsWith("Check the number of increments (discretization)! = ", form.TextBoxALP6.Text)
         Assert.False(PROJEKTNEW.Berechnung.AxialeTragfaehigkeitExecute)
         Assert.Null(PROJEKTNEW.Berechnung.TragfaehigkeitPfahlKennwerte)
+
+        ' Zero elements reach the check of the element count, not an overflow in the
+        ' discretisation check.
+        Meldungen.Clear()
+        Eintragen(form.TextBoxALP3, "0")
+        Berechnen(form)
+        Assert.Equal({"The number of increments must be greater als 0!"}, Meldungen)
     End Sub
 
 #End Region

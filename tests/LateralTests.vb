@@ -94,6 +94,19 @@ Public Class LateralTests
         Assert.Equal(11, Zeilen(form.DataGridViewErgebnisLV10))
         Assert.Equal(form.DataGridViewErgebnisLV1(2, 0).Value, form.DataGridViewErgebnisLV10(2, 0).Value)
         Assert.Equal(500.0, Zahl(form.DataGridViewErgebnisLV10, 4, 0), 6)
+
+        ' With method 9 the calculation adds a soil boundary a tenth of the diameter above the
+        ' toe (5.2 - 0.1 = 5.1000000000000005 in binary) and takes it out again afterwards.
+        Projekt(Sub(f) f.CheckBoxLP1.Checked = True, methode:=9, form:=form)
+        For Each wert In {({7, "50000"}), ({8, "0.5"}), ({9, "100000"}), ({10, "0.5"}), ({11, "0.3"})}
+            Eintragen(form.DataGridView4, wert(0), 0, wert(1))
+        Next
+        Zeigen(form, form.TabPageINPUT1)
+        Eintragen(form.DataGridView1, 3, 0, "5.2")
+        Kopflast(form, "500", "0")
+        Meldungen.Clear()
+        Rechnen(form)
+        Assert.Equal({20.0}, PROJEKTNEW.Eingabedaten.Bodenschicht.bodenUT)
     End Sub
 
     <Fact>
@@ -321,6 +334,14 @@ Public Class LateralTests
             Assert.Equal(10 * z, Zahl(spannung, 2, i), 6)
             Assert.Equal(10 * Math.Max(0, z - 2), Zahl(spannung, 3, i), 6)
         Next
+
+        ' A limit depth below the pile toe: the reduced overburden is scaled at the toe.
+        Zeigen(form, form.TabPageINPUT3)
+        Eintragen(form.TextBoxLK33, "10")
+        Rechnen(form)
+        Zeigen(form, form.TabPageOUTPUT1)
+        Assert.Equal(11, Zeilen(spannung))
+        Assert.Equal(80.0, Zahl(spannung, 5, 10), 6)
     End Sub
 
     <Fact>
