@@ -221,8 +221,8 @@ Public Class AxialTests
     End Sub
 
     ''' <summary>
-    ''' Fault mended: the Q-z page used to be redrawn with the t-z curve number. After stepping on
-    ''' the t-z page, entering the Q-z page must show the Q-z case it was on.
+    ''' The Q-z page is redrawn with its own curve number: after stepping on the t-z page,
+    ''' entering the Q-z page shows the Q-z case it was on.
     ''' </summary>
     <Fact>
     Public Sub QzSeiteZeigtNachBlaetternAufDerTzSeiteIhrenEigenenLastfall()
@@ -354,9 +354,9 @@ Public Class AxialTests
 #Region "6 Hinweis zur Diskretisierung"
 
     ''' <summary>
-    ''' Fault mended: the table builders of Berechnung sent their discretisation note to the
-    ''' default instance ProjektMaske, which on the calculation thread is a second, hidden form.
-    ''' With pile toe 10 m and 3 elements the last node lies at 3 · 3.33333 = 9.99999 m.
+    ''' The table builders of Berechnung send their discretisation note to the visible main
+    ''' window, not to a second, hidden default instance of ProjektMaske on the calculation
+    ''' thread. With pile toe 10 m and 3 elements the last node lies at 3 · 3.33333 = 9.99999 m.
     ''' </summary>
     <Fact>
     Public Sub DiskretisierungsHinweisDerBerechnungLandetImSichtbarenFenster()
@@ -399,7 +399,7 @@ Public Class AxialTests
 #Region "7 Regeln und Fehlerwege"
 
     ''' <summary>
-    ''' Issue 7, the axial soil grid: the method chosen in the combo box is stored for the layer
+    ''' The axial soil grid: the method chosen in the combo box is stored for the layer
     ''' (with the β, f_lim, Nq and q_lim of that method) and the capacity then runs to results.
     ''' </summary>
     <Fact>
