@@ -13,7 +13,7 @@ Partial Public Class Bodenschicht
 
         ' The language flag is read once per call, so all messages of one call use the same
         ' choice.
-        Dim ENG As Boolean = Input.PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Sprache
+        Dim Sprache As Boolean = Input.PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Sprache
 
         ' Writes only into the currently selected tab; with any other tab selected the method
         ' changes nothing and reports nothing.
@@ -30,7 +30,7 @@ Partial Public Class Bodenschicht
             ' A failed field is reported but does not stop the remaining fields from being
             ' written, so one call can raise several messages.
             If Not Input.aktualisierenFormat2(bodenGlobalKolk, EingabeForm.TextBoxAB41) Then
-                If ENG = True Then
+                If Sprache = True Then
                     Call Output.AnalyseBeschreibung(EingabeForm, "Der globale Kolk wurde nicht richtig geladen!", MsgBoxStyle.Critical)
                 Else
                     Call Output.AnalyseBeschreibung(EingabeForm, "The global scour was not correctly loaded!", MsgBoxStyle.Critical)
@@ -38,7 +38,7 @@ Partial Public Class Bodenschicht
             End If
 
             If Not Input.aktualisierenFormat2(bodenGrenztiefe, EingabeForm.TextBoxAB42) Then
-                If ENG = True Then
+                If Sprache = True Then
                     Call Output.AnalyseBeschreibung(EingabeForm, "Die Grenztiefe des Kolks wurde nicht richtig geladen!", MsgBoxStyle.Critical)
                 Else
                     Call Output.AnalyseBeschreibung(EingabeForm, "The limit depth of scour was not correctly loaded!", MsgBoxStyle.Critical)
@@ -46,7 +46,7 @@ Partial Public Class Bodenschicht
             End If
 
             If Not Input.aktualisierenFormat2(bodenLokalKolk, EingabeForm.TextBoxAB43) Then
-                If ENG = True Then
+                If Sprache = True Then
                     Call Output.AnalyseBeschreibung(EingabeForm, "Der lokale Kolk wurde nicht richtig geladen!", MsgBoxStyle.Critical)
                 Else
                     Call Output.AnalyseBeschreibung(EingabeForm, "The local scour was not correctly loaded!", MsgBoxStyle.Critical)
@@ -63,7 +63,7 @@ Partial Public Class Bodenschicht
             End If
 
             If Not Input.aktualisierenFormat2(bodenGlobalKolk, EingabeForm.TextBoxLK31) Then
-                If ENG = True Then
+                If Sprache = True Then
                     Call Output.AnalyseBeschreibung(EingabeForm, "Der globale Kolk wurde nicht richtig geladen!", MsgBoxStyle.Critical)
                 Else
                     Call Output.AnalyseBeschreibung(EingabeForm, "The global scour was not correctly loaded!", MsgBoxStyle.Critical)
@@ -73,7 +73,7 @@ Partial Public Class Bodenschicht
             ' On this tab the limit depth goes to LK33 and the local scour to LK32, unlike the
             ' ascending order on the first tab; keep this mapping when moving controls.
             If Not Input.aktualisierenFormat2(bodenGrenztiefe, EingabeForm.TextBoxLK33) Then
-                If ENG = True Then
+                If Sprache = True Then
                     Call Output.AnalyseBeschreibung(EingabeForm, "Die Grenztiefe des Kolks wurde nicht richtig geladen!", MsgBoxStyle.Critical)
                 Else
                     Call Output.AnalyseBeschreibung(EingabeForm, "The limit depth of scour was not correctly loaded!", MsgBoxStyle.Critical)
@@ -81,7 +81,7 @@ Partial Public Class Bodenschicht
             End If
 
             If Not Input.aktualisierenFormat2(bodenLokalKolk, EingabeForm.TextBoxLK32) Then
-                If ENG = True Then
+                If Sprache = True Then
                     Call Output.AnalyseBeschreibung(EingabeForm, "Der lokale Kolk wurde nicht richtig geladen!", MsgBoxStyle.Critical)
                 Else
                     Call Output.AnalyseBeschreibung(EingabeForm, "The local scour was not correctly loaded!", MsgBoxStyle.Critical)
