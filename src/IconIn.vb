@@ -914,10 +914,9 @@ Module IconIn
 
         If saveFileProjektDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            Dim File_Name As String = IO.Path.GetFileName(saveFileProjektDialog.FileName)
-            ' Drops the extension, whatever its length. For example, "DatenExport.txt"
-            ' becomes "DatenExport".
-            File_Name = IO.Path.GetFileNameWithoutExtension(File_Name)
+            ' The file name without its extension, whatever its length. For example,
+            ' "DatenExport.txt" gives "DatenExport".
+            Dim File_Name As String = IO.Path.GetFileNameWithoutExtension(saveFileProjektDialog.FileName)
 
             ' The trailer line is "* " plus the file name without extension. The two line breaks
             ' end that line and leave one empty line after it.
