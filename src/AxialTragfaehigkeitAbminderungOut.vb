@@ -77,7 +77,6 @@ Module AxialTragfaehigkeitAbminderungOut
         Dim Farbe As Drawing.Color
         Dim LinienStyle As Drawing2D.DashStyle
         Dim Strichstaerke As Double
-        Dim LegendPos As ZedGraph.LegendPos
         Dim gridschalter As Boolean
 #End Region
 

@@ -29,7 +29,6 @@ Public Class LateralGrenzzustandBerechnung
         Dim anzahlIteration As Integer = PROJEKTNEW.Eingabedaten.Berechnungsverfahren.anzahlIteration
         Dim Berechnung As Berechnung
         Dim kopfeinspannung As Double = PROJEKTNEW.Eingabedaten.FaelleBelastung.LateralStatischLast.kopfeinspannung
-        Dim balken As Integer
         Berechnung = PROJEKTNEW.Berechnung
         Dim Hload As List(Of Double) = PROJEKTNEW.Eingabedaten.FaelleBelastung.LateralStatischLast.Hload
         Dim Mload As List(Of Double) = PROJEKTNEW.Eingabedaten.FaelleBelastung.LateralStatischLast.Mload

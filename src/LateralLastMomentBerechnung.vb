@@ -50,8 +50,6 @@
 
     Public Sub Ausfuehrung(ByVal EingabeForm As ProjektMaske)
         Dim anzahlIteration = Input.PROJEKTNEW.Eingabedaten.Berechnungsverfahren.anzahlIteration
-        Dim tolerance As Double
-        Dim sprache As Boolean
 
         Dim kopfeinspannung = Input.PROJEKTNEW.Eingabedaten.FaelleBelastung.LateralStatischLast.kopfeinspannung
         Dim Berechnung = Input.PROJEKTNEW.Berechnung

@@ -357,10 +357,8 @@ Public Class SAZugMatrixReihenfolgeBerechnung
     ''' packet is one column.
     ''' </summary>
     Sub getZugReihenfolge(ByRef MatrixLastPacket As SAZugMatrixFmaxBerechnung)
-        Dim RecordsAffected As Integer
         Dim Max As Double
         Dim ElementIndex As Integer
-        Dim Ni As Double
 
         Dim Matrix As List(Of List(Of Double)) = PROJEKTNEW.Eingabedaten.AxialZyklischLast.ZugPacketTable
         For i1 As Integer = 1 To MatrixLastPacket.countRow - 1 Step 1
