@@ -221,35 +221,13 @@ Module zyklischLastInINI
     End Sub
 
     Private Function SplitCsvZeile(ByVal strLine As String) As String()
-        Dim felder As New System.Collections.Generic.List(Of String)
-        Dim feld As New System.Text.StringBuilder
-        Dim inQuotes As Boolean = False
-        Dim i As Integer = 0
-        Do While i < strLine.Length
-            Dim c As Char = strLine(i)
-            If inQuotes Then
-                If c = """"c Then
-                    If i + 1 < strLine.Length AndAlso strLine(i + 1) = """"c Then
-                        feld.Append(""""c)
-                        i += 1
-                    Else
-                        inQuotes = False
-                    End If
-                Else
-                    feld.Append(c)
-                End If
-            ElseIf c = """"c Then
-                inQuotes = True
-            ElseIf c = ","c Then
-                felder.Add(feld.ToString())
-                feld.Length = 0
-            Else
-                feld.Append(c)
-            End If
-            i += 1
-        Loop
-        felder.Add(feld.ToString())
-        Return felder.ToArray()
+        ' The runtime's parser splits on commas outside quoted fields and keeps the spaces; an
+        ' empty line gives one empty field, as a plain split does.
+        Using parser As New FileIO.TextFieldParser(New IO.StringReader(strLine))
+            parser.SetDelimiters(",")
+            parser.TrimWhiteSpace = False
+            Return If(parser.ReadFields(), {""})
+        End Using
     End Function
 
 #End Region
