@@ -704,10 +704,9 @@ Module Output
             ' and the text box can differ by a second.
             PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Berechnungsbeschreibung = PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Berechnungsbeschreibung & BeschreibungText & " = " & DateTime.Now & vbCrLf
 
-            Dim myPos As Integer = Eingabeform.TextBoxALP6.Text.Length
             ' The entry is appended at the end, wherever the caret is. Assigning Text resets the
             ' selection, so the next line moves the caret to the end before scrolling.
-            Eingabeform.TextBoxALP6.Text = Eingabeform.TextBoxALP6.Text.Insert(myPos, BeschreibungText & " = " & DateTime.Now & vbCrLf)
+            Eingabeform.TextBoxALP6.Text &= BeschreibungText & " = " & DateTime.Now & vbCrLf
             Eingabeform.TextBoxALP6.Select(Eingabeform.TextBoxALP6.Text.Length, 0)
             Eingabeform.TextBoxALP6.ScrollToCaret()
             ' Refresh repaints the box at once instead of waiting for the message loop, so the
@@ -738,8 +737,7 @@ Module Output
             PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Berechnungsbeschreibung = PROJEKTNEW.Eingabedaten.Berechnungsverfahren.Berechnungsbeschreibung & BeschreibungText
         End If
 
-        Dim myPos As Integer = Eingabeform.TextBoxALP6.Text.Length
-        Eingabeform.TextBoxALP6.Text = Eingabeform.TextBoxALP6.Text.Insert(myPos, BeschreibungText)
+        Eingabeform.TextBoxALP6.Text &= BeschreibungText
         Eingabeform.TextBoxALP6.Select(Eingabeform.TextBoxALP6.Text.Length, 0)
         Eingabeform.TextBoxALP6.ScrollToCaret()
         Eingabeform.TextBoxALP6.Refresh()
