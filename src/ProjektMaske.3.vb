@@ -100,8 +100,6 @@ Partial Public Class ProjektMaske
                         Using fsDeserialize As New System.IO.FileStream(commandLineArgs(1), IO.FileMode.Open)
 
                             PROJEKTNEW = formatter.Deserialize(fsDeserialize)
-                            'Die Jobdatei wird geschlossen
-                            fsDeserialize.Close()
                         End Using
                         PROJEKTNEW.Eingabedaten.Projektdaten.FileNameFullpath = commandLineArgs(1)
                         MaskeProjektInitialize(Me)
