@@ -197,7 +197,7 @@ Module Input
 
     Public Function ProjektLadenFenster(ByVal EingabeForm As ProjektMaske) As Projekt
         ' Serializable TO Formatter erzeugen 
-        Dim Formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Dim Formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New ProjektdateiBinder}
 
         EingabeForm.OpenFileDialog.InitialDirectory = System.IO.Directory.GetCurrentDirectory()
         EingabeForm.OpenFileDialog.FileName = ""

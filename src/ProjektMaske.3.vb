@@ -94,7 +94,7 @@ Partial Public Class ProjektMaske
                     Try
                         'For Auswertung
                         'Binary Data Stream wird erzeugt
-                        Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                        Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New ProjektdateiBinder}
 
                         'Werden die Daten aus dem User-File geladen
                         Using fsDeserialize As New System.IO.FileStream(commandLineArgs(1), IO.FileMode.Open)

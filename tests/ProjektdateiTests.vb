@@ -183,8 +183,9 @@ Public Class ProjektdateiTests
     ''' <summary>
     ''' A project file named on the command line is loaded by ProjektMaske.New after the licence
     ''' check, from Environment.GetCommandLineArgs(); neither can run in a test. So this test takes
-    ''' the same steps as that branch, in its order: deserialize the file with a BinaryFormatter,
-    ''' set FileNameFullpath, then MaskeProjektInitialize, MaskeInputLaden and TabPageOutShow.
+    ''' the same steps as that branch, in its order: deserialize the file with a BinaryFormatter
+    ''' and the program's ProjektdateiBinder, set FileNameFullpath, then MaskeProjektInitialize,
+    ''' MaskeInputLaden and TabPageOutShow.
     ''' </summary>
     <Fact>
     Public Sub ProjektdateiVonDerKommandozeileWirdInDieMaskeGeladen()
@@ -197,7 +198,7 @@ Public Class ProjektdateiTests
         form.Close()
 
         Dim neu = ErstelleProjektMaske()
-        Dim formatter As New BinaryFormatter
+        Dim formatter As New BinaryFormatter With {.Binder = New ProjektdateiBinder}
         Dim fsDeserialize As New IO.FileStream(datei, IO.FileMode.Open)
         PROJEKTNEW = formatter.Deserialize(fsDeserialize)
         fsDeserialize.Close()
@@ -260,8 +261,15 @@ Public Class ProjektdateiTests
 
         MitDateiDialog(fremd, Sub() Klicken(form, "PictureIcon2_Click"))
         MitDateiDialog(Nothing, Sub() Klicken(form, "LadenMenuItem_Click"))
-        Assert.Equal(2, DialogTitel.Count)
-        Assert.Equal({"Das Projekt wurde nicht geladen!", "Das Projekt wurde nicht geladen!"}, Meldungen)
+        ' A file that holds a type no project holds is not read: none of that type's code runs.
+        Dim typDatei = IO.Path.Combine(Ordner, "FremderTyp.DorvoTra")
+        Using strom = IO.File.Create(typDatei)
+            Call New BinaryFormatter().Serialize(strom, New FremderTyp)
+        End Using
+        MitDateiDialog(typDatei, Sub() Klicken(form, "PictureIcon2_Click"))
+        Assert.False(FremderTyp.Gelesen)
+        Assert.Equal(3, DialogTitel.Count)
+        Assert.Equal(Enumerable.Repeat("Das Projekt wurde nicht geladen!", 3), Meldungen)
         Assert.Null(PROJEKTNEW)
         Assert.Equal(titel, form.Text)
 
@@ -272,7 +280,7 @@ Public Class ProjektdateiTests
         MitDateiDialog(fremd, Sub() Klicken(form, "PictureIcon2_Click"))
         Assert.Equal("Do you want to save the current project?", Meldungen.Last())
         Assert.Same(offen, PROJEKTNEW)
-        Assert.Equal(2, DialogTitel.Count)
+        Assert.Equal(3, DialogTitel.Count)
     End Sub
 
     <Fact>
@@ -419,4 +427,15 @@ Public Class ProjektdateiTests
 
 #End Region
 
+End Class
+
+''' <summary>A type that no project file holds; it notes when a formatter has read it.</summary>
+<Serializable>
+Public Class FremderTyp
+    Public Shared Gelesen As Boolean
+
+    <Runtime.Serialization.OnDeserialized>
+    Private Sub NachDemLesen(context As Runtime.Serialization.StreamingContext)
+        Gelesen = True
+    End Sub
 End Class
