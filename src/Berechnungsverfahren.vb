@@ -180,7 +180,7 @@ Public Class Berechnungsverfahren
                 AnalyseBeschreibung(EingabeForm, "Check the lateral load!", MsgBoxStyle.Critical)
             End If
             Return False
-        ElseIf lateraleLastMoment = True AndAlso PROJEKTNEW.Eingabedaten.FaelleVerformung.AxialStatischVerformung.VVerformung.Count < 1 Then
+        ElseIf lateraleLastMoment = True AndAlso PROJEKTNEW.Eingabedaten.FaelleVerformung.LateralStatischVerformung.HVerformung.Count < 1 Then
             If Sprache = True Then
                 AnalyseBeschreibung(EingabeForm, "Überprüfen Sie die laterale Verschiebung!", MsgBoxStyle.Critical)
             Else
