@@ -27,7 +27,7 @@ Public Class EAPDruckMatrixTragReduktionBerechnung
         For r As Integer = Me.MatrixTragReduktion.Count - 1 To 0 Step -1
             ' Vector and rows are matched from the end, so the vector's last element goes with the
             ' last row.
-            Me.MatrixTragReduktion(r)(Column) = AddVector.getElement(c) + Me.MatrixTragReduktion(r)(7)
+            Me.MatrixTragReduktion(r)(Column) = AddVector.getElement(c) + Me.MatrixTragReduktion(r)(Column)
             c -= 1
         Next
     End Sub

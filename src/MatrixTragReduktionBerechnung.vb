@@ -127,9 +127,8 @@ Public Class MatrixTragReduktionBerechnung
         ' i-Elemente in den Vektor einfügen
         For j = MatrixTragReduktion.Count - 1 To 0 Step -1
 
-            ' The new value is the vector element plus column 3 of the same row, not plus the old
-            ' content of Column. If Column is 3, the old value is therefore added to itself.
-            MatrixTragReduktion(j)(Column) = AddVector.getElement(i) + MatrixTragReduktion(j)(3)
+            ' The new value is the vector element plus the old content of Column in the same row.
+            MatrixTragReduktion(j)(Column) = AddVector.getElement(i) + MatrixTragReduktion(j)(Column)
             i = i - 1
 
         Next
