@@ -8,6 +8,8 @@ Partial Public Class ProjektMaske
 #Region "Berechnung"
     Private Sub BerechnungMenuItem_Click(sender As Object, e As EventArgs) Handles BerechnungMenuItem.Click
         If PROJEKTNEW IsNot Nothing Then
+            ' While a calculation runs the menu starts none, as the calculate icon is disabled then.
+            If Ausfuehrungsberechnung IsNot Nothing AndAlso Ausfuehrungsberechnung.IsAlive Then Return
             PictureIcon6.Enabled = False
             ProgressBar1.Value = 1
             MaskeInputUeberpruefen(Me)
@@ -18,7 +20,7 @@ Partial Public Class ProjektMaske
             TabPageOutLoeschen(Me)
             TabPageOutShow(Me)
 
-            ' A new thread is created on every click and replaces the reference held in
+            ' A new thread is created on every such click and replaces the reference held in
             ' Ausfuehrungsberechnung. IsBackground stays False, so the process keeps running until
             ' MenuBerechnungStarten returns, even after the form is closed. WinForms controls may
             ' only be touched from the UI thread, so code on this thread has to marshal any

@@ -249,7 +249,8 @@ Public Class LateralTests
     ''' <summary>
     ''' The cancel icon stops a running calculation with the window shown: in linear elastic soil
     ''' no load step fails, so the limit load stepping runs until it is cancelled. The program goes
-    ''' on, reports each calculation as not completed, and then calculates in sand.
+    ''' on, reports each calculation as not completed, and then calculates in sand. While one runs,
+    ''' the calculate menu starts no second one.
     ''' </summary>
     <Fact>
     Public Sub AbbrechenBeendetDieLaufendeBerechnung()
@@ -266,6 +267,8 @@ Public Class LateralTests
                 Threading.Thread.Sleep(20)
             Loop
             Assert.True(faden.IsAlive)
+            Klicken(form, "BerechnungMenuItem_Click")
+            Assert.Same(faden, Ausfuehrungsberechnung)
             Klicken(form, "PictureIcon7_Click")
             Abwarten(faden, 30)
 
