@@ -256,6 +256,11 @@ Partial Public Class ProjektMaske
     ''' This sub-routine (event handler) is called when the ThreadComplete event is raised.
     ''' </summary>
     Public Sub AusfuehrungEventHandler() Handles Me.ThreadComplete
+        ' The event is raised on the calculation thread; the form's controls are set on its own.
+        If InvokeRequired Then
+            Invoke(New Action(AddressOf AusfuehrungEventHandler))
+            Return
+        End If
 
         '#####################################################################################
         'Progress bar shows the finishing of the calculation

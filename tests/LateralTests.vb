@@ -42,9 +42,17 @@ Public Class LateralTests
         Eintragen(form.DataGridView6, 2, 0, m)
     End Sub
 
-    ''' <summary>Calculates; every message box, the "not successfully completed" one included, would be a fault.</summary>
+    ''' <summary>
+    ''' Calculates; every message box, the "not successfully completed" one included, would be a
+    ''' fault. The calculation's end (ThreadComplete) enables the calculate icon on the form's thread.
+    ''' </summary>
     Private Shared Sub Rechnen(form As ProjektMaske)
+        Dim aufDemRechenfaden = False
+        Dim merken As EventHandler = Sub(s, e) aufDemRechenfaden = aufDemRechenfaden OrElse form.InvokeRequired
+        AddHandler form.PictureIcon6.EnabledChanged, merken
         Berechnen(form)
+        RemoveHandler form.PictureIcon6.EnabledChanged, merken
+        Assert.False(aufDemRechenfaden)
         Assert.DoesNotContain("The current calculation is not successfully completed!", Meldungen)
         Assert.Empty(Meldungen)
     End Sub
