@@ -18,7 +18,6 @@ Public Class ProjektdateiBinder
         If Typ.IsGenericType Then
             Return Typ.GetGenericTypeDefinition() Is GetType(List(Of )) AndAlso Typ.GetGenericArguments().All(AddressOf Erlaubt)
         End If
-        Return Typ.Assembly Is GetType(ProjektdateiBinder).Assembly OrElse Typ.IsPrimitive OrElse _
-            Typ Is GetType(String) OrElse Typ Is GetType(DateTime) OrElse Typ Is GetType(TimeSpan)
+        Return Typ.Assembly Is GetType(ProjektdateiBinder).Assembly OrElse Typ.IsPrimitive OrElse Typ Is GetType(String)
     End Function
 End Class
